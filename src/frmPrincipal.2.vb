@@ -256,7 +256,7 @@ Partial Public Class frmPrincipal
     End Function
 
 #End Region
-    Private Sub nudCTDRetardoBytesRespuesta_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub nudCTDRetardoBytesRespuesta_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudCTDRetardoBytesRespuesta.ValueChanged
         Try
             ' The form is not yet visible during Load, so the value set from My.Settings there is
             ' not saved again.
@@ -303,6 +303,7 @@ Partial Public Class frmPrincipal
     End Sub
 
 #Region "Recepción de datos serial - Proceso de datos"
+    Private Delegate Sub Delegate_AppendTextoenColor(ByVal control As RichTextBox, ByVal texto As String, ByVal color As Color)
     Public Sub AppendTextoenColor(ByVal control As RichTextBox, ByVal texto As String, ByVal color As Color)
         Try
             '--Saca la consola del log serial del CTDserial

@@ -73,6 +73,7 @@ Partial Public Class frmPrincipal
         End While
     End Sub
 
+    Private Delegate Sub Delegate_ADCP_GenerarBarrido(ByVal numbarrido As Byte)
     Private Sub ADCP_GenerarBarrido(ByVal numbarrido As Byte)
         Try
             ' The burst reads the NumericUpDown controls and writes labels, so it must run on the

@@ -237,6 +237,18 @@ Partial Public Class frmPrincipal
     End Sub
 
     ''' <summary>
+    ''' Waits the given milliseconds while the form keeps handling its messages, so the window
+    ''' still paints between the bytes of a reply.
+    ''' </summary>
+    Private Sub Mi_Sleep(ByVal milisegundos As Integer)
+        Dim reloj As Stopwatch = Stopwatch.StartNew()
+        Do While reloj.ElapsedMilliseconds < milisegundos
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(1)
+        Loop
+    End Sub
+
+    ''' <summary>
     ''' NudNumCTDsTotal_ValueChanged - Control del cambio del número total de CTDs.
     ''' </summary>
     ''' <param name="sender">Objeto que ha ejecutado la orden de evento</param>

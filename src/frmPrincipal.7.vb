@@ -176,7 +176,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub SerialCTDserial_DataReceived(sender As Object, e As SerialDataReceivedEventArgs)
+    Private Sub SerialCTDserial_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles SerialCTDserial.DataReceived
         Try
             ' Data is accumulated until a CRLF arrives. The whole buffer is passed on then,
             ' including anything after the CRLF.

@@ -10,6 +10,7 @@ Partial Public Class frmPrincipal
 
 #Region "************ CTD Serial ***********"
     'PROCESAR TRAMAS DESDE EL PUERTO COM
+    Private Delegate Sub Delegate_CTDserial_Procesar_Trama(ByVal tramaIn As String)
     Private Sub CTDserial_Procesar_Trama(tramaIn As String)
         Try
             ' Serial data arrives off the UI thread, so the call is re-run on the form's thread

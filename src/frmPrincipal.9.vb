@@ -228,7 +228,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub BtnBorrarLog_Click(sender As Object, e As EventArgs)
+    Private Sub BtnBorrarLog_Click(sender As Object, e As EventArgs) Handles btnBorrarLog.Click
         Try
             ' Only the CTD log box is cleared; rtbxCTDSerialLog is kept.
             rtbxCTDlog.Text = ""
@@ -236,7 +236,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub BtnRevisionDatos_Click(sender As Object, e As EventArgs)
+    Private Sub BtnRevisionDatos_Click(sender As Object, e As EventArgs) Handles btnRevisionDatos.Click
         Try
 
             Dim Ruta As String = My.Application.Info.DirectoryPath & "\" & "RevisionDatos.txt"
@@ -299,7 +299,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Try
             Dim a As DateTime = Now.ToUniversalTime
             ' Rebuilding the Date drops the milliseconds and leaves the Kind Unspecified.
@@ -309,7 +309,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         ' This sets the clock five minutes behind the current UTC time.
         Dim b As DateTime = Now.AddMinutes(-5.0)
