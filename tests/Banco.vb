@@ -3,6 +3,9 @@ Imports System.Reflection
 Imports System.Text
 Imports System.Threading
 
+' The tests share the program's folder, My.Settings and the display: one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Test bench: builds frmPrincipal behind the start check (handle created, Load not raised) and
 ''' joins its simulators to socat pseudo-terminal pairs, as the instrument's host would.
@@ -15,20 +18,10 @@ Public Module Banco
     Public ReadOnly Carpeta As String = Path.GetDirectoryName(GetType(frmPrincipal).Assembly.Location)
 
     Public Function NuevoFormulario() As frmPrincipal
-        EnLaCarpetaDelPrograma()
         Dim f As New frmPrincipal()
         Dim h As IntPtr = f.Handle
         Return f
     End Function
-
-    ''' <summary>
-    ''' My.Application.Info (one per thread) takes the entry assembly, here the test runner in the
-    ''' NuGet cache, for the program's folder; it is given the program's own assembly, as when the
-    ''' program runs, so that the program's files land in Carpeta.
-    ''' </summary>
-    Public Sub EnLaCarpetaDelPrograma()
-        GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", Miembros).SetValue(Simulador_Oceanografica.My.MyProject.Application, New ApplicationServices.AssemblyInfo(GetType(frmPrincipal).Assembly))
-    End Sub
 
     ''' <summary>Deletes the files the program writes in its folder, so each test starts afresh.</summary>
     Public Sub BorrarFicheros()

@@ -19,18 +19,9 @@ Public Class CtdSerialTests
         Simulador_Oceanografica.My.MySettings.Default.Save()
     End Sub
 
-    ''' <summary>
-    ''' A new form whose My.Application.Info is the program's own assembly (under the test runner it
-    ''' is the runner's), so that the program's files land in Carpeta as when the program runs.
-    ''' </summary>
-    Private Shared Function Nuevo() As frmPrincipal
-        GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Simulador_Oceanografica.My.MyProject.Application, New ApplicationServices.AssemblyInfo(GetType(frmPrincipal).Assembly))
-        Return NuevoFormulario()
-    End Function
-
     ''' <summary>A new form with the serial CTD started on the pair's port at 9600.</summary>
     Private Shared Function Arrancar(par As ParSerie) As frmPrincipal
-        Dim f As frmPrincipal = Nuevo()
+        Dim f As frmPrincipal = NuevoFormulario()
         Llamar(f, "lnkRefrescarPuertos_LinkClicked", Nothing, Nothing)
         f.cmbCTDSerialPuertos.Text = par.Puerto
         f.cmbCTDSerialVelocidad.Text = "9600"
@@ -70,7 +61,7 @@ Public Class CtdSerialTests
 
     <Fact>
     Public Sub START_pide_la_velocidad_y_STOP_cierra_el_puerto()
-        Using par As New ParSerie(60), f As frmPrincipal = Nuevo()
+        Using par As New ParSerie(60), f As frmPrincipal = NuevoFormulario()
             Llamar(f, "lnkRefrescarPuertos_LinkClicked", Nothing, Nothing)
             f.cmbCTDSerialPuertos.Text = par.Puerto
             Assert.Contains("Seleccione la velocidad", CerrarMensaje(Sub() Llamar(f, "btnCTDSerialStart_Click", Nothing, Nothing)))
@@ -122,7 +113,7 @@ Public Class CtdSerialTests
             Assert.Equal("True#30#1#True#1#True#2#True#1#True#1#True#True#True#0", File.ReadAllLines(Configuracion)(0))
         End Using
 
-        Using f As frmPrincipal = Nuevo()
+        Using f As frmPrincipal = NuevoFormulario()
             Llamar(f, "CTDserial_LeerConfiguracion")
             Assert.Equal({30D, 1D, 1D, 2D, 1D, 1D}, {f.nudCTDserialSampleIntervalInductivo.Value, f.nudCTDserialOutputFormat.Value, f.nudCTDserialTempUnit.Value, f.nudCTDserialCondUnits.Value, f.nudCTDserialPresUnit.Value, f.nudCTDserialOxUnits.Value})
             Assert.All({f.chkCTDserialPumpControl, f.chkCTDserialOutputTemp, f.chkCTDserialOutputCond, f.chkCTDserialOutputPres, f.chkCTDserialOuputOx, f.chkCTDserialOutputSal, f.chkCTDserialOutputSV, f.chkCTDserialTxSampleNum},
@@ -241,7 +232,7 @@ Public Class CtdSerialTests
 
     <Fact>
     Public Sub La_configuracion_guardada_vuelve_entera_y_sin_fichero_nada_cambia()
-        Using f As frmPrincipal = Nuevo()
+        Using f As frmPrincipal = NuevoFormulario()
             f.chkCTDserialPumpControl.Checked = True
             f.nudCTDserialSampleIntervalInductivo.Value = 45
             f.nudCTDserialOutputFormat.Value = 2
@@ -255,7 +246,7 @@ Public Class CtdSerialTests
         End Using
         Assert.Equal("True#45#2#False#0#True#1#False#1#True#0#False#True#False#42", File.ReadAllLines(Configuracion)(0))
 
-        Using f As frmPrincipal = Nuevo()
+        Using f As frmPrincipal = NuevoFormulario()
             Llamar(f, "CTDserial_LeerConfiguracion")
             Assert.Equal("True#45#2#False#0#True#1#False#1#True#0#False#True#False#42",
                          String.Join("#", f.chkCTDserialPumpControl.Checked, f.nudCTDserialSampleIntervalInductivo.Value, f.nudCTDserialOutputFormat.Value, f.chkCTDserialOutputTemp.Checked,
@@ -266,7 +257,7 @@ Public Class CtdSerialTests
         End Using
 
         File.Delete(Configuracion)
-        Using f As frmPrincipal = Nuevo()
+        Using f As frmPrincipal = NuevoFormulario()
             Llamar(f, "CTDserial_LeerConfiguracion")
             Assert.Contains("-- No existen configuraciones previas.", f.rtbxCTDSerialLog.Text)
             Assert.Equal(0D, f.nudCTDserialSampleNumber.Value)

@@ -373,7 +373,6 @@ Public Class CtdTests
 
     <Fact>
     Public Sub El_retardo_entre_bytes_se_aplica_y_se_guarda_en_My_Settings()
-        EnLaCarpetaDelPrograma()
         Using par As New ParSerie(58), f As New FormularioSinCarga()
             f.Show()
             Assert.True(f.Visible)
