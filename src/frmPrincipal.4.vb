@@ -37,10 +37,12 @@ Partial Public Class frmPrincipal
             mvarADCPStartBarrido = True
 
             ' The loop needs its own thread because it sleeps. ADCP_GenerarBarrido passes its work
-            ' back to the UI thread.
+            ' back to the UI thread. It is a background thread, so closing the window ends the
+            ' program.
             Dim tProceso As Thread
             tProceso = New Thread(AddressOf ADCP_IniciarBarrido)
             tProceso.SetApartmentState(ApartmentState.STA)
+            tProceso.IsBackground = True
             tProceso.Start()
 
         Catch ex As Exception
@@ -122,7 +124,7 @@ Partial Public Class frmPrincipal
                     ''''''''''''''''''''''
                     Dim tramaBarrido2 As String = ""
                     'rafagas del perfil de ROPA
-                    For i As Byte = 1 To CByte(nudADCPNumeroCapas.Value)
+                    For i As Integer = 1 To CInt(nudADCPNumeroCapas.Value)
                         ' Each value is rounded to an integer and padded to two digits, for
                         ' example 7 becomes "07".
                         Dim Rafaga1 As String = Format(CInt(GenAleatorio_Entre(0, 99)), "00")
@@ -181,7 +183,7 @@ Partial Public Class frmPrincipal
                     ''''''''''''''''''''''
                     Dim tramaBarrido2b2 As String = ""
                     'rafagas del perfil poco profundo
-                    For i As Byte = 1 To CByte(nudADCPNumeroCapasP1.Value)
+                    For i As Integer = 1 To CInt(nudADCPNumeroCapasP1.Value)
                         Dim Rafaga1 As String = Format(CInt(GenAleatorio_Entre(0, 99)), "00")
                         Dim Rafaga2 As String = Format(CInt(GenAleatorio_Entre(0, 99)), "00")
                         Dim Rafaga3 As String = Format(CInt(GenAleatorio_Entre(0, 99)), "00")
@@ -259,7 +261,7 @@ Partial Public Class frmPrincipal
             SplitLineas = New String() {}
             'Leemos el fichero
             Dim objReader As New System.IO.StreamReader(Ruta)
-            cDatosFichero = objReader.ReadToEnd
+            cDatosFichero = objReader.ReadLine
             objReader.Close()
 
             Me.Cursor = Cursors.WaitCursor
