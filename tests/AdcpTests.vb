@@ -6,6 +6,10 @@ Public Class AdcpTests
 
     Private Const OK As String = "OK" & vbCrLf
 
+    Public Sub New()
+        BorrarFicheros()
+    End Sub
+
     ''' <summary>A form with the ADCP started on the pair's port, as a user starts it.</summary>
     Private Shared Function ADCPEnMarcha(par As ParSerie) As frmPrincipal
         Dim f As frmPrincipal = NuevoFormulario()
@@ -34,10 +38,6 @@ Public Class AdcpTests
         Return Date.ParseExact(Split(respuesta, """")(1), "yyyy-MM-dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>Clicks a button of the hidden form: raises its Click event, which the form handles.</summary>
-    Private Shared Sub Pulsar(boton As Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(boton, {EventArgs.Empty})
-    End Sub
 
     <Fact>
     Public Sub Los_comandos_responden_como_los_construye_el_codigo()
@@ -117,9 +117,7 @@ Public Class AdcpTests
             par.Preguntar("hola", OK)
             Assert.Equal(OK, par.Preguntar("SAVE,ALL", OK))
         End Using
-        ' The program's folder is My.Application's, which under the test runner is the runner's.
-        Dim fichero As String = Path.Combine(Simulador_Oceanografica.My.MyProject.Application.Info.DirectoryPath, "config_adcp.txt")
-        Assert.True(File.Exists(fichero))
+        Assert.True(File.Exists(Path.Combine(Carpeta, "config_adcp.txt")))
 
         Using par As New ParSerie(43), f As frmPrincipal = ADCPEnMarcha(par)
             Llamar(f, "ADCP_LeerConfiguracion")
@@ -128,7 +126,6 @@ Public Class AdcpTests
             par.Preguntar("hola", OK)
             Assert.Equal("65535,1,0,0,10,99.9,1,65535,255,0.00,""SOMERO.deploy"",1,55,0" & vbCrLf & OK, par.Preguntar("GETPLAN1", OK))
         End Using
-        File.Delete(fichero)
     End Sub
 
     <Fact>

@@ -35,6 +35,11 @@ Public Module Banco
         Return GetType(frmPrincipal).GetMethod(metodo, Miembros).Invoke(f, args)
     End Function
 
+    ''' <summary>Clicks a button of the hidden form: raises its Click event, which the form handles.</summary>
+    Public Sub Pulsar(boton As Button)
+        GetType(Button).GetMethod("OnClick", Miembros).Invoke(boton, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Keeps the form's messages flowing while the given time passes.</summary>
     Public Sub Bombear(ms As Integer)
         Dim reloj As Stopwatch = Stopwatch.StartNew()

@@ -55,10 +55,6 @@ Public Class CtdTests
         Return Path.Combine(Carpeta, nombre)
     End Function
 
-    Private Shared Sub Pulsar(boton As Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(boton, New Object() {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Sends a line and waits for its whole reply, which ends in the given text.</summary>
     Private Shared Function Respuesta(par As ParSerie, linea As String, final As String) As String
         Dim recibido As String = par.Preguntar(linea, final)
