@@ -13,9 +13,7 @@ Public Class AdcpTests
     ''' <summary>A form with the ADCP started on the pair's port, as a user starts it.</summary>
     Private Shared Function ADCPEnMarcha(par As ParSerie) As frmPrincipal
         Dim f As frmPrincipal = NuevoFormulario()
-        Llamar(f, "lnkRefrescarPuertos_LinkClicked", Nothing, Nothing)
-        f.cmbADCPPuertos.Text = par.Puerto
-        f.cmbADCPConfiguracion.Text = "9600"
+        Elegir(f, f.cmbADCPPuertos, f.cmbADCPConfiguracion, par.Puerto)
         Llamar(f, "btnStartADCP_Click", Nothing, Nothing)
         Return f
     End Function

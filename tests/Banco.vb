@@ -35,6 +35,13 @@ Public Module Banco
         Return GetType(frmPrincipal).GetMethod(metodo, Miembros).Invoke(f, args)
     End Function
 
+    ''' <summary>Chooses a tab's port (from the refreshed port lists) and 9600, as a user does before START.</summary>
+    Public Sub Elegir(f As frmPrincipal, puertos As ComboBox, velocidad As ComboBox, puerto As String)
+        Llamar(f, "lnkRefrescarPuertos_LinkClicked", Nothing, Nothing)
+        puertos.Text = puerto
+        velocidad.Text = "9600"
+    End Sub
+
     ''' <summary>Clicks a button of the hidden form: raises its Click event, which the form handles.</summary>
     Public Sub Pulsar(boton As Button)
         GetType(Button).GetMethod("OnClick", Miembros).Invoke(boton, {EventArgs.Empty})

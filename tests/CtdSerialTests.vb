@@ -22,9 +22,7 @@ Public Class CtdSerialTests
     ''' <summary>A new form with the serial CTD started on the pair's port at 9600.</summary>
     Private Shared Function Arrancar(par As ParSerie) As frmPrincipal
         Dim f As frmPrincipal = NuevoFormulario()
-        Llamar(f, "lnkRefrescarPuertos_LinkClicked", Nothing, Nothing)
-        f.cmbCTDSerialPuertos.Text = par.Puerto
-        f.cmbCTDSerialVelocidad.Text = "9600"
+        Elegir(f, f.cmbCTDSerialPuertos, f.cmbCTDSerialVelocidad, par.Puerto)
         Llamar(f, "btnCTDSerialStart_Click", Nothing, Nothing)
         Return f
     End Function

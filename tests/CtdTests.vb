@@ -34,9 +34,7 @@ Public Class CtdTests
 
     Private Shared Sub Arrancar(f As frmPrincipal, par As ParSerie)
         If f.nudCTDRetardoBytesRespuesta.Value > 1 Then f.nudCTDRetardoBytesRespuesta.Value = 1
-        Llamar(f, "lnkRefrescarPuertos_LinkClicked", Nothing, Nothing)
-        f.cmbCTDpuertos.Text = par.Puerto
-        f.cmbCTDvelocidad.Text = "9600"
+        Elegir(f, f.cmbCTDpuertos, f.cmbCTDvelocidad, par.Puerto)
         Llamar(f, "btnCTDstart_Click", Nothing, Nothing)
         Assert.Equal("STOP", f.btnCTDStart.Text)
     End Sub
@@ -376,9 +374,7 @@ Public Class CtdTests
             Simulador_Oceanografica.My.MySettings.Default.Reload()
             Assert.Equal(25, Simulador_Oceanografica.My.MySettings.Default.RetardoRespuesta)
 
-            Llamar(f, "lnkRefrescarPuertos_LinkClicked", Nothing, Nothing)
-            f.cmbCTDpuertos.Text = par.Puerto
-            f.cmbCTDvelocidad.Text = "9600"
+            Elegir(f, f.cmbCTDpuertos, f.cmbCTDvelocidad, par.Puerto)
             Llamar(f, "btnCTDstart_Click", Nothing, Nothing)
             Dim reloj As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
             Assert.Equal(Hecho, Respuesta(par, "", Hecho))

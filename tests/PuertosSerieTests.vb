@@ -11,12 +11,6 @@ Public Class PuertosSerieTests
         Simulador_Oceanografica.My.MySettings.Default.Puertos = ""
     End Sub
 
-    Private Shared Sub Elegir(f As frmPrincipal, puertos As ComboBox, velocidad As ComboBox, puerto As String)
-        Llamar(f, "lnkRefrescarPuertos_LinkClicked", Nothing, Nothing)
-        puertos.Text = puerto
-        velocidad.Text = "9600"
-    End Sub
-
     <Fact>
     Public Sub El_ADCP_arranca_despierta_y_responde_ID_y_para()
         Using par As New ParSerie(21), f As frmPrincipal = NuevoFormulario()
