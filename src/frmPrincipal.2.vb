@@ -318,7 +318,7 @@ Partial Public Class frmPrincipal
 
             If InvokeRequired Then
                 Dim d As New Delegate_AppendTextoenColor(AddressOf AppendTextoenColor)
-                Invoke(d, New Object() {control, texto, color})
+                BeginInvoke(d, New Object() {control, texto, color})
             Else
                 ' The timestamp uses local time, while the emulated clocks run in UTC.
                 texto = vbNewLine & Format(Now, "dd-MM-yy HH:mm:ss  :") & texto
@@ -426,7 +426,7 @@ Partial Public Class frmPrincipal
 
     ''' <summary>
     ''' This event runs on a serial worker thread. Chunks build up in tramaADCP until a CRLF
-    ''' arrives, and then the whole buffer is passed on, including any bytes after the CRLF.
+    ''' arrives, and then the buffer is passed on. Bytes after its last CRLF begin the next frame.
     ''' </summary>
     Private Sub SerialADCP_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialADCP.DataReceived
         Try
@@ -441,11 +441,11 @@ Partial Public Class frmPrincipal
 
     Private Sub ADCP_IniciarThread_Procesar(ByVal trama As String)
         Try
-            ' A copy is kept before the shared buffer is cleared, so bytes arriving next start a
-            ' new frame.
-            Dim tramaProcesar As String = trama
-            tramaADCP = ""
-            AppendTextoenColor(rtbADCPLog, trama, Color.Green)
+            ' The frame ends at the last CRLF. What follows stays in the shared buffer, so it and
+            ' the bytes arriving next make the next frame.
+            Dim tramaProcesar As String = trama.Substring(0, trama.LastIndexOf(vbCrLf) + 2)
+            tramaADCP = trama.Substring(tramaProcesar.Length)
+            AppendTextoenColor(rtbADCPLog, tramaProcesar, Color.Green)
 
             ' Each frame gets its own STA thread, so a slow reply does not block reception.
             Dim hiloProceso As New System.Threading.Thread(AddressOf ADCP_Procesar_Trama)

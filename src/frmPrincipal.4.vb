@@ -603,8 +603,8 @@ Partial Public Class frmPrincipal
 
     ''' <summary>
     ''' Runs on a SerialPort worker thread, not the UI thread. Text accumulates in tramaCTD until a
-    ''' CR LF arrives; a line ended only by LF does not trigger processing. Any bytes after the CR
-    ''' LF are passed on in the same buffer.
+    ''' CR LF arrives; a line ended only by LF does not trigger processing. Bytes after the last
+    ''' CR LF begin the next frame.
     ''' </summary>
     Private Sub SerialCTD_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles SerialCTD.DataReceived
         Try
@@ -624,12 +624,13 @@ Partial Public Class frmPrincipal
 
     Private Sub CTD_IniciarThread_Procesar(ByVal trama As String)
         Try
-            Dim ftrama As String = trama
+            Dim ftrama As String = trama.Substring(0, trama.LastIndexOf(vbNewLine) + 2)
 
-            ' The buffer is cleared before the thread starts. Each complete buffer gets its own
-            ' thread, so two buffers can be processed at the same time, in no guaranteed order.
-            tramaCTD = ""
-            AppendTextoenColor(rtbxCTDlog, trama, Color.Green)
+            ' The buffer keeps only what follows the last CR LF before the thread starts. Each
+            ' complete frame gets its own thread, so two frames can be processed at the same time,
+            ' in no guaranteed order.
+            tramaCTD = trama.Substring(ftrama.Length)
+            AppendTextoenColor(rtbxCTDlog, ftrama, Color.Green)
 
             Dim t As Thread
             t = New Thread(AddressOf CTD_Procesar_Trama)

@@ -149,7 +149,7 @@ Partial Public Class frmPrincipal
 
                                                     If cicloctd = numCTDs - 1 Then
                                                         Mi_Sleep(GenAleatorio_Entre(4, 7))
-                                                        CTD_EnviarTramaSerial("<RemoteReply><!--start logging at = " & str_MyAuxStartDateTime & "/" & vbNewLine &
+                                                        CTD_EnviarTramaSerial("<RemoteReply><!--start logging at = " & str_MyAuxStartDateTime & ", sample interval = " & nudCTDSampleIntervalInductivo.Value & " seconds-->" & vbNewLine &
                                                             Me.trmExecuted & vbNewLine & Me.trmRemoteReplay & vbNewLine & Me.trmExecuted & vbNewLine)
                                                     End If
 
@@ -409,7 +409,7 @@ Partial Public Class frmPrincipal
                                                 If Me.chkCTDStarLater.Checked Then
                                                     trmSolicitudTemporalDS &= "not logging, waiting to start at " & Automatizar_Formato_Fecha(Me.dtpCTDSiguienteTomaDeMuestras.Value, False) & vbNewLine
                                                 Else
-                                                    If Me.mvarCTDComenzadoTomaMuestras(cicloctd) Then
+                                                    If Me.mvarCTDComenzadoTomaMuestras(cmbCTDactual.SelectedIndex) Then
                                                         trmSolicitudTemporalDS &= "logging data" & vbNewLine
                                                     End If
                                                 End If

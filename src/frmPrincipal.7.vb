@@ -17,7 +17,7 @@ Partial Public Class frmPrincipal
                     If ((mvarCTDComenzadoTomaMuestras(CTDcont) = False) AndAlso (mvarCTDProxMuestra(CTDcont).Year > 1999) AndAlso (mvarCTDProxMuestra(CTDcont) < mvarCTDclock)) Then
                         mvarCTDComenzadoTomaMuestras(CTDcont) = True
                         If (InStr(mvarInfoCTD(CTDcont), ";") > 0) Then
-                            If (IsNumeric(CInt(Split(mvarInfoCTD(CTDcont), ";")(0)))) Then
+                            If (IsNumeric(Split(mvarInfoCTD(CTDcont), ";")(0))) Then
                                 cmbCTDactual.SelectedIndex = CTDcont
                                 If (chkCTDEncendido.Checked) Then
                                     CTD_Guardar_Muestra_enSIM(CTDcont)
@@ -178,8 +178,8 @@ Partial Public Class frmPrincipal
 
     Private Sub SerialCTDserial_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles SerialCTDserial.DataReceived
         Try
-            ' Data is accumulated until a CRLF arrives. The whole buffer is passed on then,
-            ' including anything after the CRLF.
+            ' Data is accumulated until a CRLF arrives. The buffer is passed on then; anything
+            ' after its last CRLF begins the next frame.
             tramaCTDs += SerialCTDserial.ReadExisting()
             If tramaCTDs.Contains(vbCrLf) Then
                 CTDserial_IniciarThread_Procesar(tramaCTDs)
@@ -191,12 +191,12 @@ Partial Public Class frmPrincipal
 
     Private Sub CTDserial_IniciarThread_Procesar(ByVal trama As String)
         Try
-            Dim tramInt As String = trama
-            ' The buffer is cleared before the worker starts, so the next bytes begin a new frame.
-            ' The copy in tramInt is what gets processed.
-            tramaCTDs = ""
+            Dim tramInt As String = trama.Substring(0, trama.LastIndexOf(vbCrLf) + 2)
+            ' Before the worker starts, the buffer keeps only what follows the last CRLF, so it
+            ' begins the next frame. The copy in tramInt is what gets processed.
+            tramaCTDs = trama.Substring(tramInt.Length)
 
-            AppendTextoenColor(rtbxCTDSerialLog, trama, Color.Green)
+            AppendTextoenColor(rtbxCTDSerialLog, tramInt, Color.Green)
 
             ' Each frame gets its own STA thread, so this receive handler returns without waiting.
             Dim thPFT As Threading.Thread = New Threading.Thread(AddressOf CTDserial_Procesar_Trama)

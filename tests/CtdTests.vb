@@ -141,7 +141,7 @@ Public Class CtdTests
 
             Assert.Equal(Fin, Respuesta(par, "#05DATETIME=01022024100000", Fin))
             Assert.Equal(New Date(2024, 1, 2, 10, 0, 0), f.mvarCTDclock)
-            Assert.Equal("<RemoteReply><!--start logging at = 02 Jan 2024 09:00:00/" & vbCrLf & Fin, Respuesta(par, "#05STARTDATETIME=01022024090000", Fin))
+            Assert.Equal("<RemoteReply><!--start logging at = 02 Jan 2024 09:00:00, sample interval = 0 seconds-->" & vbCrLf & Fin, Respuesta(par, "#05STARTDATETIME=01022024090000", Fin))
             Assert.Equal(New Date(2024, 1, 2, 9, 0, 0), f.dtpCTDStartDateTime.Value)
 
             Assert.Equal(Remoto & Hecho, Respuesta(par, "#05SAMPLEINTERVAL=30", Remoto & Hecho))
@@ -197,6 +197,12 @@ Public Class CtdTests
             Dim uno As String = Respuesta(par, "#07DS", FinDS)
             Assert.Contains("SERIAL NO. 20407", uno)
             Assert.DoesNotContain("20405", uno)
+
+            ' CTD 7, the second in the chain, is logging and CTD 5 is not: DS gives CTD 7's state.
+            f.cmbCTDactual.SelectedIndex = 0
+            f.mvarCTDEncendido(1) = True
+            f.mvarCTDComenzadoTomaMuestras(1) = True
+            Assert.Contains("logging data", Respuesta(par, "#07DS", FinDS))
         End Using
     End Sub
 
@@ -300,8 +306,8 @@ Public Class CtdTests
             f.mvarCTDclock = New Date(2024, 3, 3, 14, 25, 0)
             par.Vaciar()
             Llamar(f, "BtnCTDInicioManual_Click", Nothing, Nothing)
-            Assert.True(Esperar(Function() par.Recibido.EndsWith("sample interval = 30 seconds-->" & vbCrLf & Fin), 3000))
-            Assert.StartsWith("<RemoteReply><!--start logging at = 03 Mar 2024 14:40:00/" & vbCrLf & Fin & "<RemoteReply><!--start logging at = 03 Mar 2024 14:40:00,", par.Recibido)
+            Dim ambas As String = "<RemoteReply><!--start logging at = 03 Mar 2024 14:40:00, sample interval = 30 seconds-->" & vbCrLf & Fin
+            Assert.True(Esperar(Function() par.Recibido = ambas & ambas, 3000), par.Recibido)
             Assert.True(Esperar(Function() serie.Recibido.EndsWith("seconds-->" & vbCrLf & Hecho), 3000))
             Assert.StartsWith("STARTDATETIME=03032024144000" & vbCrLf & "<start dateTime = 03 Mar 2024 14:40:00/>" & vbCrLf & Hecho & "STARTLATER" & vbCrLf, serie.Recibido)
             Assert.True(f.chkCTDEncendido.Checked)
