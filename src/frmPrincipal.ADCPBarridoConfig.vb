@@ -632,10 +632,10 @@ Partial Public Class frmPrincipal
             tramaCTD = trama.Substring(ftrama.Length)
             AppendTextoenColor(rtbxCTDlog, ftrama, Color.Green)
 
-            Dim t As Thread
-            t = New Thread(AddressOf CTD_Procesar_Trama)
-            t.SetApartmentState(ApartmentState.STA)
-            t.Start(ftrama)
+            Dim hiloProceso As Thread
+            hiloProceso = New Thread(AddressOf CTD_Procesar_Trama)
+            hiloProceso.SetApartmentState(ApartmentState.STA)
+            hiloProceso.Start(ftrama)
 
         Catch ex As Exception
             AppendTextoenColor(rtbxCTDlog, "Error al inicial el proceso: " & Err.Description, Color.Red)

@@ -24,8 +24,8 @@ Partial Public Class frmPrincipal
             Else
 
                 Dim isError As Boolean = False
-                Dim arrResponses As String()
-                arrResponses = Split(tramaIn, vbNewLine)
+                Dim arrComandos As String()
+                arrComandos = Split(tramaIn, vbNewLine)
 
                 ' One buffer serves all lines and all CTDs of the frame. DS and DD append to it,
                 ' so a G0 request sends every CTD's block together on the last pass. SL and GETCD
@@ -34,18 +34,18 @@ Partial Public Class frmPrincipal
 
                 Dim is_writeProcess As Boolean = False
 
-                For i As Int16 = 0 To arrResponses.Length - 1
+                For i As Int16 = 0 To arrComandos.Length - 1
 
                     ' This is reset for each line, so the unprocessed-line log below judges each
                     ' line on its own.
                     is_writeProcess = False
 
-                    Dim respuesta As String = arrResponses(i)
+                    Dim comando As String = arrComandos(i)
 
                     ' A blank first line is acknowledged with trmExecuted. Blank lines elsewhere,
                     ' such as the empty piece after a trailing vbNewLine, are skipped without
                     ' being logged.
-                    If respuesta.Length = 0 Then
+                    If comando.Length = 0 Then
 
                         If i = 0 Then
                             CTD_EnviarTramaSerial(Me.trmExecuted & vbNewLine)
@@ -64,13 +64,13 @@ Partial Public Class frmPrincipal
                     ' The first character routes the line. !, #, $ or * address a CTD by the two
                     ' characters that follow; anything else is a modem command handled in the Else
                     ' branch. A prefixed line shorter than 3 characters throws at Substring(1, 2).
-                    If respuesta.Substring(0, 1) = "!" Or respuesta.Substring(0, 1) = "#" Or respuesta.Substring(0, 1) = "$" Or respuesta.Substring(0, 1) = "*" Then
+                    If comando.Substring(0, 1) = "!" Or comando.Substring(0, 1) = "#" Or comando.Substring(0, 1) = "$" Or comando.Substring(0, 1) = "*" Then
 
                         ' With simulated CTD failure on, addressed commands get no reply and are
                         ' logged as unprocessed. Modem commands still answer.
                         If Not (chkSimularFalloCTDsInductivos.Checked) Then
 
-                            Dim idCTD As String = respuesta.Substring(1, 2)
+                            Dim idCTD As String = comando.Substring(1, 2)
                             Dim numCTDs As Integer = 1
                             Dim es_cadena_de_CTDs As Boolean = False
 
@@ -79,7 +79,7 @@ Partial Public Class frmPrincipal
                                 ' selected in turn, and the id is taken from nudCTDidActual
                                 ' instead of from the command. Any other non-numeric id is not
                                 ' handled and the line is logged as unprocessed.
-                                If respuesta.Substring(1, 2) = "G0" Then
+                                If comando.Substring(1, 2) = "G0" Then
                                     numCTDs = nudNumCTDsTotal.Value
                                     es_cadena_de_CTDs = True
                                 End If
@@ -104,14 +104,14 @@ Partial Public Class frmPrincipal
                                             Seleccionar_CTDactual_xID(CInt(idCTD))
                                         End If
 
-                                        If InStr(UCase(respuesta), "STARTDATETIME") > 0 Or InStr(UCase(respuesta), "STARTLATER") > 0 Or InStr(UCase(respuesta), "DATETIME") > 0 Then
+                                        If InStr(UCase(comando), "STARTDATETIME") > 0 Or InStr(UCase(comando), "STARTLATER") > 0 Or InStr(UCase(comando), "DATETIME") > 0 Then
 
                                             If Not isError Then
 
                                                 ' "STARTDATETIME" also contains "DATETIME", so the
                                                 ' clock-setting command is recognised by the absence
                                                 ' of "START".
-                                                If InStr(UCase(respuesta), "DATETIME") > 0 And InStr(UCase(respuesta), "START") = 0 Then
+                                                If InStr(UCase(comando), "DATETIME") > 0 And InStr(UCase(comando), "START") = 0 Then
 
                                                     If cicloctd = 0 Then
 
@@ -119,7 +119,7 @@ Partial Public Class frmPrincipal
                                                         ' before the date is parsed. A malformed date
                                                         ' therefore still gets the normal reply before the
                                                         ' exception ends the frame.
-                                                        CTD_EnviarTramaSerial(Me.trmExecuted & vbNewLine & Me.trmRemoteReplay & vbNewLine & Me.trmExecuted & vbNewLine)
+                                                        CTD_EnviarTramaSerial(Me.trmExecuted & vbNewLine & Me.trmRemoteReply & vbNewLine & Me.trmExecuted & vbNewLine)
 
                                                     End If
 
@@ -127,7 +127,7 @@ Partial Public Class frmPrincipal
                                                     ' day (2-3), year (4-7), hour (8-9), minute (10-11)
                                                     ' and second (12-13). Shorter text, or an impossible
                                                     ' date, throws.
-                                                    Dim MyAuxFecha As String = Split(respuesta, "=")(1)
+                                                    Dim MyAuxFecha As String = Split(comando, "=")(1)
                                                     ' One clock is shared by all CTDs; in a chain every
                                                     ' pass writes the same value.
                                                     mvarCTDclock = New DateTime(MyAuxFecha.Substring(4, 4), MyAuxFecha.Substring(0, 2), MyAuxFecha.Substring(2, 2), MyAuxFecha.Substring(8, 2), MyAuxFecha.Substring(10, 2), MyAuxFecha.Substring(12, 2))
@@ -138,11 +138,11 @@ Partial Public Class frmPrincipal
 
                                                 End If
 
-                                                If InStr(UCase(respuesta), "STARTDATETIME") > 0 Then
+                                                If InStr(UCase(comando), "STARTDATETIME") > 0 Then
 
                                                     ' Uses the same 14-digit month, day, year, hour,
                                                     ' minute, second layout as the clock command.
-                                                    Dim MyAuxFecha As String = Split(respuesta, "=")(1)
+                                                    Dim MyAuxFecha As String = Split(comando, "=")(1)
                                                     Dim MyAuxStartDateTime As DateTime = New DateTime(MyAuxFecha.Substring(4, 4), MyAuxFecha.Substring(0, 2), MyAuxFecha.Substring(2, 2), MyAuxFecha.Substring(8, 2), MyAuxFecha.Substring(10, 2), MyAuxFecha.Substring(12, 2))
 
                                                     Dim str_MyAuxStartDateTime As String = Automatizar_Formato_Fecha(MyAuxStartDateTime, False)
@@ -150,7 +150,7 @@ Partial Public Class frmPrincipal
                                                     If cicloctd = numCTDs - 1 Then
                                                         Mi_Sleep(GenAleatorio_Entre(4, 7))
                                                         CTD_EnviarTramaSerial("<RemoteReply><!--start logging at = " & str_MyAuxStartDateTime & ", sample interval = " & nudCTDSampleIntervalInductivo.Value & " seconds-->" & vbNewLine &
-                                                            Me.trmExecuted & vbNewLine & Me.trmRemoteReplay & vbNewLine & Me.trmExecuted & vbNewLine)
+                                                            Me.trmExecuted & vbNewLine & Me.trmRemoteReply & vbNewLine & Me.trmExecuted & vbNewLine)
                                                     End If
 
                                                     Me.dtpCTDStartDateTime.Value = MyAuxStartDateTime
@@ -165,7 +165,7 @@ Partial Public Class frmPrincipal
 
                                                 End If
 
-                                                If InStr(UCase(respuesta), "STARTLATER") > 0 Then
+                                                If InStr(UCase(comando), "STARTLATER") > 0 Then
 
                                                     ' STARTLATER carries no time of its own. It reuses
                                                     ' whatever dtpCTDStartDateTime already holds.
@@ -178,7 +178,7 @@ Partial Public Class frmPrincipal
                                                     If cicloctd = numCTDs - 1 Then
                                                         Mi_Sleep(GenAleatorio_Entre(4, 7))
                                                         CTD_EnviarTramaSerial("<RemoteReply><!--start logging at = " & str_MyStartdate & ", sample interval = " & nudCTDSampleIntervalInductivo.Value & " seconds-->" & vbNewLine &
-                                                        Me.trmExecuted & vbNewLine & Me.trmRemoteReplay & vbNewLine & Me.trmExecuted & vbNewLine)
+                                                        Me.trmExecuted & vbNewLine & Me.trmRemoteReply & vbNewLine & Me.trmExecuted & vbNewLine)
                                                     End If
 
 
@@ -202,14 +202,14 @@ Partial Public Class frmPrincipal
 
                                         End If
 
-                                        If InStr(UCase(respuesta), "SETENABLEFULLPWRTX") Then
+                                        If InStr(UCase(comando), "SETENABLEFULLPWRTX") Then
 
                                             If Not isError Then
 
                                                 ' The value after "=" is compared numerically with
                                                 ' 1. "1" enables, other numbers disable, and
                                                 ' non-numeric text throws and ends the frame.
-                                                chkCTDSetEnableFullPwrTx.Checked = IIf(Split(respuesta, "=")(1) = 1, True, False)
+                                                chkCTDSetEnableFullPwrTx.Checked = IIf(Split(comando, "=")(1) = 1, True, False)
 
                                                 If cicloctd = numCTDs - 1 Then
                                                     Mi_Sleep(GenAleatorio_Entre(4, 7))
@@ -238,15 +238,15 @@ Partial Public Class frmPrincipal
                                         ' or "#05T20CC". InStr returns a position, and And with
                                         ' the Boolean gives a nonzero result only when both
                                         ' conditions hold.
-                                        If (InStr(UCase(respuesta), "TCC") And respuesta.Length = 6 Or InStr(UCase(respuesta), "T20CC") And respuesta.Length = 8) Then
+                                        If (InStr(UCase(comando), "TCC") And comando.Length = 6 Or InStr(UCase(comando), "T20CC") And comando.Length = 8) Then
 
                                             If cicloctd = numCTDs - 1 Then 'cuando llega al último CTD
 
                                                 Mi_Sleep(GenAleatorio_Entre(4, 7))
 
                                                 If Not isError Then
-                                                    CTD_EnviarTramaSerial(Me.trmRemoteReplay & Me.trmExecuting & "àE}rþ" & "<CableCouplerTest status='GOOD' Z='" & CInt(GenAleatorio_Entre(1533, 5900)) & "'/>" & vbNewLine &
-                                                                          Me.trmExecuted & Me.trmRemoteReplay & vbNewLine & Me.trmExecuted & vbNewLine)
+                                                    CTD_EnviarTramaSerial(Me.trmRemoteReply & Me.trmExecuting & "àE}rþ" & "<CableCouplerTest status='GOOD' Z='" & CInt(GenAleatorio_Entre(1533, 5900)) & "'/>" & vbNewLine &
+                                                                          Me.trmExecuted & Me.trmRemoteReply & vbNewLine & Me.trmExecuted & vbNewLine)
 
                                                 Else
 
@@ -263,20 +263,20 @@ Partial Public Class frmPrincipal
                                         ' No length is checked here, so each keyword matches
                                         ' anywhere in the line. DS, SL and DD below guard with
                                         ' exact lengths instead.
-                                        If InStr(UCase(respuesta), "SAMPLEINTERVAL") > 0 Or
-                                            InStr(UCase(respuesta), "ADAPTIVEPUMPCONTROL") > 0 Or
-                                            InStr(UCase(respuesta), "OUTPUTFORMAT") > 0 Or
-                                            InStr(UCase(respuesta), "OUTPUTTEMP") > 0 Or
-                                            InStr(UCase(respuesta), "SETTEMPUNITS") > 0 Or
-                                            InStr(UCase(respuesta), "OUTPUTCOND") > 0 Or
-                                            InStr(UCase(respuesta), "SETCONDUNITS") > 0 Or
-                                            InStr(UCase(respuesta), "OUTPUTPRESS") > 0 Or
-                                            InStr(UCase(respuesta), "SETPRESSUNITS") > 0 Or
-                                            InStr(UCase(respuesta), "OUTPUTOX") > 0 Or
-                                            InStr(UCase(respuesta), "SETOXUNITS") > 0 Or
-                                            InStr(UCase(respuesta), "OUTPUTSAL") > 0 Or
-                                            InStr(UCase(respuesta), "OUTPUTSV") > 0 Or
-                                            InStr(UCase(respuesta), "TXSAMPLENUM") > 0 Then
+                                        If InStr(UCase(comando), "SAMPLEINTERVAL") > 0 Or
+                                            InStr(UCase(comando), "ADAPTIVEPUMPCONTROL") > 0 Or
+                                            InStr(UCase(comando), "OUTPUTFORMAT") > 0 Or
+                                            InStr(UCase(comando), "OUTPUTTEMP") > 0 Or
+                                            InStr(UCase(comando), "SETTEMPUNITS") > 0 Or
+                                            InStr(UCase(comando), "OUTPUTCOND") > 0 Or
+                                            InStr(UCase(comando), "SETCONDUNITS") > 0 Or
+                                            InStr(UCase(comando), "OUTPUTPRESS") > 0 Or
+                                            InStr(UCase(comando), "SETPRESSUNITS") > 0 Or
+                                            InStr(UCase(comando), "OUTPUTOX") > 0 Or
+                                            InStr(UCase(comando), "SETOXUNITS") > 0 Or
+                                            InStr(UCase(comando), "OUTPUTSAL") > 0 Or
+                                            InStr(UCase(comando), "OUTPUTSV") > 0 Or
+                                            InStr(UCase(comando), "TXSAMPLENUM") > 0 Then
 
                                             If Not isError Then
 
@@ -284,76 +284,76 @@ Partial Public Class frmPrincipal
                                                 ' outside the control's Minimum..Maximum range. An
                                                 ' out-of-range setting therefore ends the frame
                                                 ' before any reply is sent.
-                                                If InStr(UCase(respuesta), "SAMPLEINTERVAL") > 0 Then
-                                                    Me.nudCTDSampleIntervalInductivo.Value = CDec(Split(respuesta, "=")(1))
+                                                If InStr(UCase(comando), "SAMPLEINTERVAL") > 0 Then
+                                                    Me.nudCTDSampleIntervalInductivo.Value = CDec(Split(comando, "=")(1))
                                                     CTD_Calcular_Primer_Barrido()
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "ADAPTIVEPUMPCONTROL") > 0 Then
+                                                If InStr(UCase(comando), "ADAPTIVEPUMPCONTROL") > 0 Then
                                                     ' Only "Y" enables; any other value clears the box.
                                                     ' A line with no "=" throws on index (1).
-                                                    Me.chkCTDpumpControl.Checked = IIf(Split(respuesta, "=")(1) = "Y", True, False)
+                                                    Me.chkCTDpumpControl.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "OUTPUTFORMAT") > 0 Then
-                                                    Me.nudCTDOutputFormat.Value = CDec(Split(respuesta, "=")(1))
+                                                If InStr(UCase(comando), "OUTPUTFORMAT") > 0 Then
+                                                    Me.nudCTDOutputFormat.Value = CDec(Split(comando, "=")(1))
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "OUTPUTTEMP") > 0 Then
-                                                    Me.chkCTDOutputTemp.Checked = IIf(Split(respuesta, "=")(1) = "Y", True, False)
+                                                If InStr(UCase(comando), "OUTPUTTEMP") > 0 Then
+                                                    Me.chkCTDOutputTemp.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "SETTEMPUNITS") > 0 Then
-                                                    Me.nudCTDTempUnit.Value = CDec(Split(respuesta, "=")(1))
+                                                If InStr(UCase(comando), "SETTEMPUNITS") > 0 Then
+                                                    Me.nudCTDTempUnit.Value = CDec(Split(comando, "=")(1))
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "OUTPUTCOND") > 0 Then
-                                                    Me.chkCTDOutputCond.Checked = IIf(Split(respuesta, "=")(1) = "Y", True, False)
+                                                If InStr(UCase(comando), "OUTPUTCOND") > 0 Then
+                                                    Me.chkCTDOutputCond.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "SETCONDUNITS") > 0 Then
-                                                    Me.nudCTDCondUnits.Value = CDec(Split(respuesta, "=")(1))
+                                                If InStr(UCase(comando), "SETCONDUNITS") > 0 Then
+                                                    Me.nudCTDCondUnits.Value = CDec(Split(comando, "=")(1))
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "OUTPUTPRESS") > 0 Then
-                                                    Me.chkCTDOutputPres.Checked = IIf(Split(respuesta, "=")(1) = "Y", True, False)
+                                                If InStr(UCase(comando), "OUTPUTPRESS") > 0 Then
+                                                    Me.chkCTDOutputPres.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "SETPRESSUNITS") > 0 Then
-                                                    Me.nudCTDPresUnit.Value = CDec(Split(respuesta, "=")(1))
+                                                If InStr(UCase(comando), "SETPRESSUNITS") > 0 Then
+                                                    Me.nudCTDPresUnit.Value = CDec(Split(comando, "=")(1))
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "OUTPUTOX") > 0 Then
-                                                    Me.chkCTDOuputOx.Checked = IIf(Split(respuesta, "=")(1) = "Y", True, False)
+                                                If InStr(UCase(comando), "OUTPUTOX") > 0 Then
+                                                    Me.chkCTDOuputOx.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "SETOXUNITS") > 0 Then
-                                                    Me.nudCTDOxUnits.Value = CDec(Split(respuesta, "=")(1))
+                                                If InStr(UCase(comando), "SETOXUNITS") > 0 Then
+                                                    Me.nudCTDOxUnits.Value = CDec(Split(comando, "=")(1))
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "OUTPUTSAL") > 0 Then
-                                                    Me.chkCTDOutputSal.Checked = IIf(Split(respuesta, "=")(1) = "Y", True, False)
+                                                If InStr(UCase(comando), "OUTPUTSAL") > 0 Then
+                                                    Me.chkCTDOutputSal.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "OUTPUTSV") > 0 Then
-                                                    Me.chkCTDOutputSV.Checked = IIf(Split(respuesta, "=")(1) = "Y", True, False)
+                                                If InStr(UCase(comando), "OUTPUTSV") > 0 Then
+                                                    Me.chkCTDOutputSV.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
                                                     is_writeProcess = True
                                                 End If
 
-                                                If InStr(UCase(respuesta), "TXSAMPLENUM") > 0 Then
-                                                    Me.chkCTDTxSampleNum.Checked = IIf(Split(respuesta, "=")(1) = "Y", True, False)
+                                                If InStr(UCase(comando), "TXSAMPLENUM") > 0 Then
+                                                    Me.chkCTDTxSampleNum.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
                                                     is_writeProcess = True
                                                 End If
 
@@ -362,7 +362,7 @@ Partial Public Class frmPrincipal
                                                 ' at the last CTD.
                                                 If (cicloctd = numCTDs - 1) And is_writeProcess Then 'cuando llega al último CTD
                                                     Mi_Sleep(GenAleatorio_Entre(4, 7))
-                                                    CTD_EnviarTramaSerial(Me.trmRemoteReplay & vbNewLine &
+                                                    CTD_EnviarTramaSerial(Me.trmRemoteReply & vbNewLine &
                                                                           Me.trmExecuted & vbNewLine)
                                                 End If
 
@@ -384,9 +384,9 @@ Partial Public Class frmPrincipal
 
                                         ' The exact length of 5, as in "#05DS", keeps longer
                                         ' commands that contain "DS" out of this branch.
-                                        If InStr(UCase(respuesta), "DS") > 0 And respuesta.Length = 5 Then
+                                        If InStr(UCase(comando), "DS") > 0 And comando.Length = 5 Then
 
-                                            trmSolicitudTemporalDS &= Me.trmRemoteReplay
+                                            trmSolicitudTemporalDS &= Me.trmRemoteReply
 
                                             ' The serial number is "204" followed by the two-digit
                                             ' id, so id 5 gives "20405".
@@ -451,12 +451,12 @@ Partial Public Class frmPrincipal
                                             If isError Then
                                                 Dim cant_err As Integer = Generar_Errores_Artificiales(trmSolicitudTemporalDS)
 
-                                                trmSolicitudTemporalDS &= Me.trmRemoteReplay & vbNewLine
+                                                trmSolicitudTemporalDS &= Me.trmRemoteReply & vbNewLine
                                                 trmSolicitudTemporalDS &= "<ERROR type='IM RECEIVE' msg='" & cant_err & " invalid characters received'/>" & vbNewLine
                                                 trmSolicitudTemporalDS &= Me.trmExecuted & vbNewLine
 
                                             Else
-                                                trmSolicitudTemporalDS &= Me.trmRemoteReplay & vbNewLine
+                                                trmSolicitudTemporalDS &= Me.trmRemoteReply & vbNewLine
 
                                                 trmSolicitudTemporalDS &= Me.trmExecuted
 
@@ -473,7 +473,7 @@ Partial Public Class frmPrincipal
 
                                         ' Any line containing STOP matches; there is no length
                                         ' check.
-                                        If InStr(UCase(respuesta), "STOP") > 0 Then
+                                        If InStr(UCase(comando), "STOP") > 0 Then
 
                                             If Not isError Then
 
@@ -518,7 +518,7 @@ Partial Public Class frmPrincipal
 
                                         ' A sample count of 0 is accepted here, unlike DD, which
                                         ' needs at least one sample.
-                                        If InStr(UCase(respuesta), "SL") > 0 And respuesta.Length = 5 And nudCTDsampleNumber.Value > -1 Then
+                                        If InStr(UCase(comando), "SL") > 0 And comando.Length = 5 And nudCTDsampleNumber.Value > -1 Then
 
                                             ' The id is padded to two digits, so id 5 reads
                                             ' config_ctd_SD_05.txt beside the executable. If the
@@ -533,7 +533,7 @@ Partial Public Class frmPrincipal
                                                 ' carries the first CTD's sample, and the error
                                                 ' reply (sent on the last pass) carries the last
                                                 ' CTD's.
-                                                trmSolicitudTemporalDS = Me.trmRemoteReplay
+                                                trmSolicitudTemporalDS = Me.trmRemoteReply
 
                                                 Dim ArrSDctds() As String = File.ReadAllLines(CTDSDfile, System.Text.Encoding.UTF8)
 
@@ -550,7 +550,7 @@ Partial Public Class frmPrincipal
 
                                                 If Not isError Then
 
-                                                    trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReplay & vbNewLine &
+                                                    trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReply & vbNewLine &
                                                         Me.trmExecuted & vbNewLine
 
                                                     If cicloctd = 0 Then
@@ -562,7 +562,7 @@ Partial Public Class frmPrincipal
                                                 Else
                                                     Dim cant_err As Integer = Generar_Errores_Artificiales(trmSolicitudTemporalDS)
 
-                                                    trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReplay & vbNewLine
+                                                    trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReply & vbNewLine
                                                     trmSolicitudTemporalDS = trmSolicitudTemporalDS & "<ERROR type='IM RECEIVE' msg='" & cant_err & " invalid characters received'/>" & vbNewLine
                                                     trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmExecuted & vbNewLine
 
@@ -586,7 +586,7 @@ Partial Public Class frmPrincipal
                                         ' long, for example "#05DD000010,000020": the start number
                                         ' is read at index 5, the end number at index 12, and the
                                         ' single character at index 11 is not checked.
-                                        If UCase(respuesta.Substring(3, 2)) = "DD" And respuesta.Length = 18 And nudCTDsampleNumber.Value > 0 Then
+                                        If UCase(comando.Substring(3, 2)) = "DD" And comando.Length = 18 And nudCTDsampleNumber.Value > 0 Then
 
                                             If Me.chkCTDEncendido.Checked Then
                                                 AppendTextoenColor(rtbxCTDlog, "Los CTD deben estar parados para solicitar muestras anteriores.", Color.Red)
@@ -602,8 +602,8 @@ Partial Public Class frmPrincipal
 
                                                 If File.Exists(CTDSDfile) Then
 
-                                                    Dim desde As Integer = CInt(respuesta.Substring(5, 6))
-                                                    Dim hasta As Integer = CInt(respuesta.Substring(12, 6))
+                                                    Dim desde As Integer = CInt(comando.Substring(5, 6))
+                                                    Dim hasta As Integer = CInt(comando.Substring(12, 6))
 
                                                     ' The check is strict, so a one-sample request
                                                     ' (desde = hasta) gets no reply, and hasta may not
@@ -611,12 +611,12 @@ Partial Public Class frmPrincipal
                                                     ' marks the line as processed, so it is not logged.
                                                     If desde < hasta And hasta <= nudCTDsampleNumber.Value Then
 
-                                                        trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReplay
+                                                        trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReply
 
                                                         trmSolicitudTemporalDS = trmSolicitudTemporalDS & "start sample number = " & desde & vbNewLine
 
                                                         Dim ArrSDctds() As String = File.ReadAllLines(CTDSDfile, System.Text.Encoding.UTF8)
-                                                        Dim tmpFecha5 As DateTime = Nothing
+                                                        Dim fechaMuestra As DateTime = Nothing
 
 
                                                         Dim aux_linea() As String = {}
@@ -639,9 +639,9 @@ Partial Public Class frmPrincipal
                                                                         ' parts in year, month, day, hour, minute, second
                                                                         ' order.
                                                                         aux_linea = Split(Split(ArrSDctds(j), vbTab)(1), "-")
-                                                                        tmpFecha5 = New DateTime(aux_linea(0), aux_linea(1), aux_linea(2), aux_linea(3), aux_linea(4), aux_linea(5))
+                                                                        fechaMuestra = New DateTime(aux_linea(0), aux_linea(1), aux_linea(2), aux_linea(3), aux_linea(4), aux_linea(5))
 
-                                                                        trmSolicitudTemporalDS = trmSolicitudTemporalDS & "start time = " & Me.Automatizar_Formato_Fecha(tmpFecha5, False) & vbNewLine & vbNewLine
+                                                                        trmSolicitudTemporalDS = trmSolicitudTemporalDS & "start time = " & Me.Automatizar_Formato_Fecha(fechaMuestra, False) & vbNewLine & vbNewLine
                                                                     End If
 
                                                                     Dim start_array As Integer = InStr(ArrSDctds(j), ",") + 1
@@ -655,7 +655,7 @@ Partial Public Class frmPrincipal
                                                                     Dim end_array As Integer = InStrRev(ArrSDctds(j), ",", InStrRev(ArrSDctds(j), ",", InStrRev(ArrSDctds(j), ",") - 1) - 1)
 
                                                                     aux_linea = Split(Split(ArrSDctds(j), vbTab)(1), "-")
-                                                                    tmpFecha5 = New DateTime(aux_linea(0), aux_linea(1), aux_linea(2), aux_linea(3), aux_linea(4), aux_linea(5))
+                                                                    fechaMuestra = New DateTime(aux_linea(0), aux_linea(1), aux_linea(2), aux_linea(3), aux_linea(4), aux_linea(5))
 
                                                                     Dim arr_cols As String() = Split(Mid(ArrSDctds(j), start_array, end_array - start_array + 1), ",")
 
@@ -670,14 +670,14 @@ Partial Public Class frmPrincipal
                                                                     Next
 
                                                                     trmSolicitudTemporalDS = trmSolicitudTemporalDS & aux_linea_line & " "
-                                                                    trmSolicitudTemporalDS = trmSolicitudTemporalDS & tmpFecha5.ToString("HH:mm:ss") & ", "
+                                                                    trmSolicitudTemporalDS = trmSolicitudTemporalDS & fechaMuestra.ToString("HH:mm:ss") & ", "
 
                                                                     ' Ids 6 and 7 get month-first dates; all other ids
                                                                     ' get day-first dates.
                                                                     If idCTD = 6 Or idCTD = 7 Then
-                                                                        trmSolicitudTemporalDS = trmSolicitudTemporalDS & tmpFecha5.ToString("MM-dd-yyyy") & vbNewLine
+                                                                        trmSolicitudTemporalDS = trmSolicitudTemporalDS & fechaMuestra.ToString("MM-dd-yyyy") & vbNewLine
                                                                     Else
-                                                                        trmSolicitudTemporalDS = trmSolicitudTemporalDS & tmpFecha5.ToString("dd-MM-yyyy") & vbNewLine
+                                                                        trmSolicitudTemporalDS = trmSolicitudTemporalDS & fechaMuestra.ToString("dd-MM-yyyy") & vbNewLine
                                                                     End If
 
                                                                 End If
@@ -690,7 +690,7 @@ Partial Public Class frmPrincipal
 
                                                         If Not isError Then
 
-                                                            trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReplay & vbNewLine &
+                                                            trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReply & vbNewLine &
                                                                Me.trmExecuted & vbNewLine
 
                                                             ' The success reply is sent without the random pause
@@ -702,7 +702,7 @@ Partial Public Class frmPrincipal
                                                         Else
                                                             Dim cant_err As Integer = Generar_Errores_Artificiales(trmSolicitudTemporalDS)
 
-                                                            trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReplay & vbNewLine
+                                                            trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmRemoteReply & vbNewLine
                                                             trmSolicitudTemporalDS = trmSolicitudTemporalDS & "<ERROR type='IM RECEIVE' msg='" & cant_err & " invalid characters received'/>" & vbNewLine
                                                             trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmExecuted & vbNewLine
 
@@ -781,7 +781,7 @@ Partial Public Class frmPrincipal
                         '<Executed/>
                     Else
                         'GETCD Command
-                        If InStr(UCase(respuesta), "GETCD") Then
+                        If InStr(UCase(comando), "GETCD") Then
 
                             ' This is a fixed modem configuration, matched by GETCD anywhere in
                             ' the line. It answers even with simulated CTD failure on and never
@@ -837,7 +837,7 @@ Partial Public Class frmPrincipal
 
                         End If
 
-                        If InStr(UCase(respuesta), "SETENABLEFULLPWRTX") > 0 Then
+                        If InStr(UCase(comando), "SETENABLEFULLPWRTX") > 0 Then
 
                             ' Modem commands append to the frame buffer rather than replacing it,
                             ' so text left from an earlier line of the same frame is sent again
@@ -850,7 +850,7 @@ Partial Public Class frmPrincipal
 
                         End If
 
-                        If InStr(UCase(respuesta), "SETENABLEECHO") > 0 Then
+                        If InStr(UCase(comando), "SETENABLEECHO") > 0 Then
 
                             trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmExecuted & vbNewLine
 
@@ -871,7 +871,7 @@ Partial Public Class frmPrincipal
 
                         End If
 
-                        If InStr(UCase(respuesta), "SETENABLEPROMPT") > 0 Then
+                        If InStr(UCase(comando), "SETENABLEPROMPT") > 0 Then
 
                             trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmExecuted & vbNewLine
 
@@ -890,7 +890,7 @@ Partial Public Class frmPrincipal
                         End If
 
                         ' FCL matches anywhere in the line.
-                        If InStr(UCase(respuesta), "FCL") > 0 Then
+                        If InStr(UCase(comando), "FCL") > 0 Then
 
                             trmSolicitudTemporalDS = trmSolicitudTemporalDS & Me.trmExecuted & vbNewLine
 
@@ -913,7 +913,7 @@ Partial Public Class frmPrincipal
                     ' This also catches lines suppressed by the failure checkbox and addressed
                     ' lines whose id is neither numeric nor G0.
                     If Not is_writeProcess Then
-                        AppendTextoenColor(rtbxCTDlog, "==> NO SE HA PODIDO PROCESAR EL COMANDO (CTD): " & arrResponses(i), Color.DarkViolet)
+                        AppendTextoenColor(rtbxCTDlog, "==> NO SE HA PODIDO PROCESAR EL COMANDO (CTD): " & arrComandos(i), Color.DarkViolet)
                     End If
 
 

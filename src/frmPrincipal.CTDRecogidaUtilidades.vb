@@ -199,9 +199,9 @@ Partial Public Class frmPrincipal
             AppendTextoenColor(rtbxCTDSerialLog, tramInt, Color.Green)
 
             ' Each frame gets its own STA thread, so this receive handler returns without waiting.
-            Dim thPFT As Threading.Thread = New Threading.Thread(AddressOf CTDserial_Procesar_Trama)
-            thPFT.SetApartmentState(ApartmentState.STA)
-            thPFT.Start(tramInt)
+            Dim hiloProceso As Threading.Thread = New Threading.Thread(AddressOf CTDserial_Procesar_Trama)
+            hiloProceso.SetApartmentState(ApartmentState.STA)
+            hiloProceso.Start(tramInt)
         Catch ex As Exception
             AppendTextoenColor(rtbxCTDSerialLog, "Error al inicial el proceso: " + Err.Description, Color.Red)
         End Try

@@ -80,14 +80,14 @@ Partial Public Class frmPrincipal
 
         Try
 
-            Dim strPathApp As String = My.Application.Info.DirectoryPath & "\" & "config_ctd_serial.txt"
+            Dim rutaFichero As String = My.Application.Info.DirectoryPath & "\" & "config_ctd_serial.txt"
 
-            If Not File.Exists(strPathApp) Then
+            If Not File.Exists(rutaFichero) Then
                 AppendTextoenColor(rtbxCTDSerialLog, "-- No existen configuraciones previas.", Color.Red)
                 Exit Sub
             End If
 
-            CTDserial_Leer_Fichero_Configuracion(strPathApp)
+            CTDserial_Leer_Fichero_Configuracion(rutaFichero)
 
         Catch ex As Exception
             ' A failure here only resets the cursor and logs nothing.
@@ -105,26 +105,26 @@ Partial Public Class frmPrincipal
             If InStr(Cadena, "#") > 0 Then
                 ' The field order must match the writer in
                 ' CTDserial_Actualizar_Configuracion_CTD_Actual, which joins 15 fields with '#'.
-                Dim s() As String = Split(Cadena, "#")
+                Dim campos() As String = Split(Cadena, "#")
 
                 ' If a field is missing or fails conversion, this block stops silently: earlier
                 ' controls keep the new values and later ones keep their previous values.
                 Try
-                    chkCTDserialPumpControl.Checked = s(0)
-                    nudCTDserialSampleIntervalInductivo.Value = s(1)
-                    nudCTDserialOutputFormat.Value = s(2)
-                    chkCTDserialOutputTemp.Checked = s(3)
-                    nudCTDserialTempUnit.Value = s(4)
-                    chkCTDserialOutputCond.Checked = s(5)
-                    nudCTDserialCondUnits.Value = s(6)
-                    chkCTDserialOutputPres.Checked = s(7)
-                    nudCTDserialPresUnit.Value = s(8)
-                    chkCTDserialOuputOx.Checked = s(9)
-                    nudCTDserialOxUnits.Value = s(10)
-                    chkCTDserialOutputSal.Checked = s(11)
-                    chkCTDserialOutputSV.Checked = s(12)
-                    chkCTDserialTxSampleNum.Checked = s(13)
-                    nudCTDserialSampleNumber.Value = s(14)
+                    chkCTDserialPumpControl.Checked = campos(0)
+                    nudCTDserialSampleIntervalInductivo.Value = campos(1)
+                    nudCTDserialOutputFormat.Value = campos(2)
+                    chkCTDserialOutputTemp.Checked = campos(3)
+                    nudCTDserialTempUnit.Value = campos(4)
+                    chkCTDserialOutputCond.Checked = campos(5)
+                    nudCTDserialCondUnits.Value = campos(6)
+                    chkCTDserialOutputPres.Checked = campos(7)
+                    nudCTDserialPresUnit.Value = campos(8)
+                    chkCTDserialOuputOx.Checked = campos(9)
+                    nudCTDserialOxUnits.Value = campos(10)
+                    chkCTDserialOutputSal.Checked = campos(11)
+                    chkCTDserialOutputSV.Checked = campos(12)
+                    chkCTDserialTxSampleNum.Checked = campos(13)
+                    nudCTDserialSampleNumber.Value = campos(14)
                 Catch ex As Exception
 
                 End Try
@@ -299,7 +299,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub btnADCPHoraUTC_Click(sender As Object, e As EventArgs) Handles btnADCPHoraUTC.Click
         Try
             Dim a As DateTime = Now.ToUniversalTime
             ' Rebuilding the Date drops the milliseconds and leaves the Kind Unspecified.
@@ -309,7 +309,7 @@ Partial Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnADCPMenos5min_Click(sender As Object, e As EventArgs) Handles btnADCPMenos5min.Click
 
         ' This sets the clock five minutes behind the current UTC time.
         Dim b As DateTime = Now.AddMinutes(-5.0)

@@ -22,7 +22,7 @@ Partial Public Class frmPrincipal
     'Estados para respuesta remota (la nuestra)
     Dim trmExecuted As String = "<Executed/>"
     Dim trmExecuting As String = "<Executing/>"
-    Dim trmRemoteReplay As String = "<RemoteReply>"
+    Dim trmRemoteReply As String = "<RemoteReply>"
 
     ''' <summary>
     ''' One Random instance is shared by the whole form.

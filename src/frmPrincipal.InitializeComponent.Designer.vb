@@ -10,8 +10,8 @@ Partial Public Class frmPrincipal
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPrincipal))
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.tabADCP = New System.Windows.Forms.TabPage()
-        Me.Button2 = New System.Windows.Forms.Button()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnADCPHoraUTC = New System.Windows.Forms.Button()
+        Me.btnADCPMenos5min = New System.Windows.Forms.Button()
         Me.Panel3 = New System.Windows.Forms.Panel()
         Me.Label37 = New System.Windows.Forms.Label()
         Me.rbtnADCP_COMANDO = New System.Windows.Forms.RadioButton()
@@ -305,8 +305,8 @@ Partial Public Class frmPrincipal
         '
         'tabADCP
         '
-        Me.tabADCP.Controls.Add(Me.Button2)
-        Me.tabADCP.Controls.Add(Me.Button1)
+        Me.tabADCP.Controls.Add(Me.btnADCPHoraUTC)
+        Me.tabADCP.Controls.Add(Me.btnADCPMenos5min)
         Me.tabADCP.Controls.Add(Me.Panel3)
         Me.tabADCP.Controls.Add(Me.Panel2)
         Me.tabADCP.Controls.Add(Me.TabControl3)
@@ -324,25 +324,25 @@ Partial Public Class frmPrincipal
         Me.tabADCP.Text = "    ADCP   "
         Me.tabADCP.UseVisualStyleBackColor = True
         '
-        'Button2
+        'btnADCPHoraUTC
         '
-        Me.Button2.Location = New System.Drawing.Point(219, 3)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(84, 28)
-        Me.Button2.TabIndex = 179
-        Me.Button2.Text = "Hora UTC"
-        Me.ToolTip1.SetToolTip(Me.Button2, "Ajuste de hora UTC")
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnADCPHoraUTC.Location = New System.Drawing.Point(219, 3)
+        Me.btnADCPHoraUTC.Name = "btnADCPHoraUTC"
+        Me.btnADCPHoraUTC.Size = New System.Drawing.Size(84, 28)
+        Me.btnADCPHoraUTC.TabIndex = 179
+        Me.btnADCPHoraUTC.Text = "Hora UTC"
+        Me.ToolTip1.SetToolTip(Me.btnADCPHoraUTC, "Ajuste de hora UTC")
+        Me.btnADCPHoraUTC.UseVisualStyleBackColor = True
         '
-        'Button1
+        'btnADCPMenos5min
         '
-        Me.Button1.Location = New System.Drawing.Point(309, 3)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(61, 28)
-        Me.Button1.TabIndex = 178
-        Me.Button1.Text = "-5 min"
-        Me.ToolTip1.SetToolTip(Me.Button1, "Para pruebas de ajuste de tiempo desde la MMB03. ")
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnADCPMenos5min.Location = New System.Drawing.Point(309, 3)
+        Me.btnADCPMenos5min.Name = "btnADCPMenos5min"
+        Me.btnADCPMenos5min.Size = New System.Drawing.Size(61, 28)
+        Me.btnADCPMenos5min.TabIndex = 178
+        Me.btnADCPMenos5min.Text = "-5 min"
+        Me.ToolTip1.SetToolTip(Me.btnADCPMenos5min, "Para pruebas de ajuste de tiempo desde la MMB03. ")
+        Me.btnADCPMenos5min.UseVisualStyleBackColor = True
         '
         'Panel3
         '

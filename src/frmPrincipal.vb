@@ -96,8 +96,8 @@ Partial Public Class frmPrincipal
     ''' only DevComponents.DotNetBar among UI namespaces.
     ''' </summary>
     Friend WithEvents chkSimularFalloCTDsInductivos As CheckBox
-    Friend WithEvents Button1 As Button
-    Friend WithEvents Button2 As Button
+    Friend WithEvents btnADCPMenos5min As Button
+    Friend WithEvents btnADCPHoraUTC As Button
     Friend WithEvents ToolTip1 As ToolTip
 
 #End Region

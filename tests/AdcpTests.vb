@@ -130,9 +130,9 @@ Public Class AdcpTests
     Public Sub Los_botones_ponen_el_reloj_y_el_temporizador_de_reposo_duerme_al_ADCP()
         Using par As New ParSerie(44), f As frmPrincipal = ADCPEnMarcha(par)
             par.Preguntar("hola", OK)
-            Pulsar(f.Button1)
+            Pulsar(f.btnADCPMenos5min)
             Assert.InRange(Reloj(par.Preguntar("GETCLOCKSTR", OK)), Date.UtcNow.AddMinutes(-5).AddSeconds(-3), Date.UtcNow.AddMinutes(-5))
-            Pulsar(f.Button2)
+            Pulsar(f.btnADCPHoraUTC)
             Assert.InRange(Reloj(par.Preguntar("GETCLOCKSTR", OK)), Date.UtcNow.AddSeconds(-3), Date.UtcNow)
 
             ' A quiet spell (300 ms here instead of 5 minutes) puts it back to sleep; the next line
