@@ -257,8 +257,6 @@ Partial Public Class frmPrincipal
     Private Sub ADCP_Leer_Fichero_Configuracion(ByVal Ruta As String)
         Try
             Dim cDatosFichero As String
-            Dim SplitLineas() As String
-            SplitLineas = New String() {}
             'Leemos el fichero
             Dim objReader As New System.IO.StreamReader(Ruta)
             cDatosFichero = objReader.ReadLine
@@ -320,7 +318,7 @@ Partial Public Class frmPrincipal
                     array_datos = Split(array_elementos(Contador), "{#}")
 
                     NombreElemento = array_datos(0)
-                    NombreValor = CStr(array_datos(1))
+                    NombreValor = array_datos(1)
 
                     ' Find searches nested containers. Indexing (0) throws when no control has
                     ' that name, and the inner catch skips that entry.
@@ -328,22 +326,15 @@ Partial Public Class frmPrincipal
 
                     If TypeOf elemento Is ComboBox Or TypeOf elemento Is TextBox Or TypeOf elemento Is Label Or TypeOf elemento Is MaskedTextBox Then
                         'Es una caja de texto multilinea
-                        Dim ValorAnterior As String = elemento.Text
-
-
                         ' Numeric values pass through CorreccionDecimal before being shown.
                         If IsNumeric(NombreValor) Then
                             elemento.Text = CorreccionDecimal(NombreValor)
                         Else
                             elemento.Text = NombreValor
                         End If
-
-                        Dim ValorNuevo As String = elemento.Text
                     ElseIf TypeOf elemento Is ComboBox Then
                         'Es un combo list
-                        Dim elemento2 As ComboBox = CType(Me.Controls.Find(elemento.Name, True)(0), ComboBox)
-
-                        Dim ValorAnterior As String = elemento2.Text
+                        Dim elemento2 As ComboBox = CType(elemento, ComboBox)
 
                         Try
                             elemento2.SelectedIndex = -1
@@ -351,13 +342,9 @@ Partial Public Class frmPrincipal
                             elemento2.Text = ""
                         End Try
                         elemento2.Text = NombreValor
-
-                        Dim ValorNuevo As String = elemento2.Text
                     ElseIf TypeOf elemento Is NumericUpDown Then
                         'Es un combo numérico
-                        Dim elemento2 As NumericUpDown = CType(Me.Controls.Find(elemento.Name, True)(0), NumericUpDown)
-
-                        Dim ValorAnterior As String = CStr(elemento2.Value)
+                        Dim elemento2 As NumericUpDown = CType(elemento, NumericUpDown)
 
                         ' Setting Value outside Minimum..Maximum throws. The inner catch then
                         ' skips the entry and the control keeps its previous value.
@@ -366,28 +353,18 @@ Partial Public Class frmPrincipal
                         Else
                             elemento2.Value = CDec(CorreccionDecimal(NombreValor))
                         End If
-
-                        Dim ValorNuevo As String = CStr(elemento2.Value)
                     ElseIf TypeOf elemento Is CheckBox Then
                         'Es una casilla de verificación
-                        Dim elemento2 As CheckBox = CType(Me.Controls.Find(elemento.Name, True)(0), CheckBox)
-
-                        Dim ValorAnterior As String = CStr(elemento2.Checked)
+                        Dim elemento2 As CheckBox = CType(elemento, CheckBox)
 
                         ' Accepts the "True"/"False" text written by CStr on save. Any other text
                         ' throws, and the entry is skipped.
                         elemento2.Checked = CBool(NombreValor)
-
-                        Dim ValorNuevo As String = CStr(elemento2.Checked)
                     ElseIf TypeOf elemento Is RadioButton Then
                         'Es un botón de opción
-                        Dim elemento2 As RadioButton = CType(Me.Controls.Find(elemento.Name, True)(0), RadioButton)
-
-                        Dim ValorAnterior As String = CStr(elemento2.Checked)
+                        Dim elemento2 As RadioButton = CType(elemento, RadioButton)
 
                         elemento2.Checked = CBool(NombreValor)
-
-                        Dim ValorNuevo As String = CStr(elemento2.Checked)
                     End If
                 Catch ex As Exception
 
@@ -476,7 +453,7 @@ Partial Public Class frmPrincipal
             For contador = 0 To Lista.Length - 1
                 Try
 
-                    elemento = Me.Controls.Find(Lista(contador).ToString, True)(0)
+                    elemento = Me.Controls.Find(Lista(contador), True)(0)
 
                     If TypeOf elemento Is ComboBox Or TypeOf elemento Is TextBox Or TypeOf elemento Is Label Then
                         'Es una caja de texto multilinea
@@ -486,13 +463,13 @@ Partial Public Class frmPrincipal
                         Valor = elemento.Text
                     ElseIf TypeOf elemento Is NumericUpDown Then
                         'Es una caja numérica
-                        Valor = CStr(CType(Me.Controls.Find(elemento.Name, True)(0), NumericUpDown).Value)
+                        Valor = CStr(CType(elemento, NumericUpDown).Value)
                     ElseIf TypeOf elemento Is CheckBox Then
                         'Es un item de comprobación
-                        Valor = CStr(CType(Me.Controls.Find(elemento.Name, True)(0), CheckBox).Checked)
+                        Valor = CStr(CType(elemento, CheckBox).Checked)
                     ElseIf TypeOf elemento Is RadioButton Then
                         'Es un item de botón
-                        Valor = CStr(CType(Me.Controls.Find(elemento.Name, True)(0), RadioButton).Checked)
+                        Valor = CStr(CType(elemento, RadioButton).Checked)
                     End If
 
                     'Insertamos el nombre y el valor del elemento seguido del separador de datos

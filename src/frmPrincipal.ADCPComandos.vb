@@ -24,8 +24,7 @@ Partial Public Class frmPrincipal
                 Me.Invoke(d, New Object() {tramaIn})
             Else
 
-                Dim CmParts As String() = Nothing
-                CmParts = Split(tramaIn, vbNewLine)
+                Dim CmParts As String() = Split(tramaIn, vbNewLine)
 
                 Dim tramaOut As String = ""
                 Dim procesado As Boolean = False
@@ -123,7 +122,7 @@ Partial Public Class frmPrincipal
                                 ' command-mode side of the test.
                                 If CmParts(i) = "GETCLOCKSTR" Then
 
-                                    Dim bGenError As Boolean = CBool(IIf(GenAleatorio_Entre(0, 100) > 50, True, False))
+                                    Dim bGenError As Boolean = GenAleatorio_Entre(0, 100) > 50
 
                                     If rbtnADCP_COMANDO.Checked Or bGenError Then
 
@@ -283,8 +282,7 @@ Partial Public Class frmPrincipal
                                     '50,0,0,10,0.00,0,0,0.0,0,0.00,"",0,75,0 <cr>
                                     '60,0,0,10,35.6,1,1,1.0,360,2.50,"TEST",1,1,1 <cr>
 
-                                    Dim CmParts2 As String() = Nothing
-                                    CmParts2 = Split(CmParts(i), ",")
+                                    Dim CmParts2 As String() = Split(CmParts(i), ",")
 
 
                                     ' A short frame is only logged here and parsing goes on.
@@ -342,8 +340,7 @@ Partial Public Class frmPrincipal
                                     '50,0,0,10,0.00,0,0,0.0,0,0.00,"",0,75,0 <cr>
                                     '60,0,0,10,35.6,1,1,1.0,360,2.50,"TEST",1,1,1 <cr>
 
-                                    Dim CmParts2 As String() = Nothing
-                                    CmParts2 = Split(CmParts(i), ",")
+                                    Dim CmParts2 As String() = Split(CmParts(i), ",")
 
                                     ' As with SETPLAN, a short frame is only logged and the
                                     ' indexing that follows decides whether the line succeeds.
@@ -392,11 +389,10 @@ Partial Public Class frmPrincipal
                                     '[(I) Salinity ppt]
                                     '[(I) Number of pings] n: Number of pings
 
-                                    Dim CmParts2 As String() = Nothing
                                     ' Fields read, with the name at index 0: cells 1, cell size 2,
                                     ' blanking 3, averaging interval 6. This matches GETAVG's
                                     ' reply order.
-                                    CmParts2 = Split(CmParts(i), ",")
+                                    Dim CmParts2 As String() = Split(CmParts(i), ",")
 
                                     If CmParts2.Length < 21 Then
                                         AppendTextoenColor(rtbADCPLog, "Trama SETAVG con parámetros insuficientes: " & CmParts(i), Color.Red)
@@ -432,8 +428,7 @@ Partial Public Class frmPrincipal
                                     '[(I) Salinity ppt]
                                     '[(I) Number of pings] n: Number of pings
 
-                                    Dim CmParts2 As String() = Nothing
-                                    CmParts2 = Split(CmParts(i), ",")
+                                    Dim CmParts2 As String() = Split(CmParts(i), ",")
 
                                     ' A short frame is only logged. Indexing past the end throws,
                                     ' and the catch drops the rest of the frame.
@@ -464,8 +459,7 @@ Partial Public Class frmPrincipal
 
                                 If CmParts(i).Contains("SETTMAVG,") Then
 
-                                    Dim CmParts2 As String() = Nothing
-                                    CmParts2 = Split(CmParts(i), ",")
+                                    Dim CmParts2 As String() = Split(CmParts(i), ",")
 
                                     ' Only indexes 1, 4, 9, 10 and 11 are read. The rest of the
                                     ' GETTMAVG layout is fixed in the reply and ignored here.
@@ -495,8 +489,7 @@ Partial Public Class frmPrincipal
 
                                 If CmParts(i).Contains("SETTMAVG1,") Then
 
-                                    Dim CmParts2 As String() = Nothing
-                                    CmParts2 = Split(CmParts(i), ",")
+                                    Dim CmParts2 As String() = Split(CmParts(i), ",")
 
                                     If CmParts2.Length < 12 Then
                                         AppendTextoenColor(rtbADCPLog, "Trama SETTMAVG1 con parámetros insuficientes: " & CmParts(i), Color.Red)
@@ -523,8 +516,7 @@ Partial Public Class frmPrincipal
 
                                 If CmParts(i).Contains("SETALTERNATE,") Then
 
-                                    Dim CmParts2 As String() = Nothing
-                                    CmParts2 = Split(CmParts(i), ",")
+                                    Dim CmParts2 As String() = Split(CmParts(i), ",")
 
                                     ' Field 5 goes to the idle time after plan 1. GETALTERNATE
                                     ' does not echo this value but reports a remainder computed

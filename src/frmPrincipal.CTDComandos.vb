@@ -149,7 +149,7 @@ Partial Public Class frmPrincipal
 
                                                     If cicloctd = numCTDs - 1 Then
                                                         Mi_Sleep(GenAleatorio_Entre(4, 7))
-                                                        CTD_EnviarTramaSerial("<RemoteReply><!--start logging at = " & str_MyAuxStartDateTime & ", sample interval = " & nudCTDSampleIntervalInductivo.Value & " seconds-->" & vbNewLine &
+                                                        CTD_EnviarTramaSerial(Me.trmRemoteReply & "<!--start logging at = " & str_MyAuxStartDateTime & ", sample interval = " & nudCTDSampleIntervalInductivo.Value & " seconds-->" & vbNewLine &
                                                             Me.trmExecuted & vbNewLine & Me.trmRemoteReply & vbNewLine & Me.trmExecuted & vbNewLine)
                                                     End If
 
@@ -177,7 +177,7 @@ Partial Public Class frmPrincipal
 
                                                     If cicloctd = numCTDs - 1 Then
                                                         Mi_Sleep(GenAleatorio_Entre(4, 7))
-                                                        CTD_EnviarTramaSerial("<RemoteReply><!--start logging at = " & str_MyStartdate & ", sample interval = " & nudCTDSampleIntervalInductivo.Value & " seconds-->" & vbNewLine &
+                                                        CTD_EnviarTramaSerial(Me.trmRemoteReply & "<!--start logging at = " & str_MyStartdate & ", sample interval = " & nudCTDSampleIntervalInductivo.Value & " seconds-->" & vbNewLine &
                                                         Me.trmExecuted & vbNewLine & Me.trmRemoteReply & vbNewLine & Me.trmExecuted & vbNewLine)
                                                     End If
 
@@ -830,7 +830,7 @@ Partial Public Class frmPrincipal
                                             "TMODEM4='100'" & vbNewLine &
                                             "/>" & vbNewLine &
                                             "</ConfigurationData>" & vbNewLine &
-                                            "<Executed/>" & vbNewLine
+                                            Me.trmExecuted & vbNewLine
 
                             CTD_EnviarTramaSerial(trmSolicitudTemporalDS)
                             is_writeProcess = True

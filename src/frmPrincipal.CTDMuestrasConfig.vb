@@ -161,7 +161,7 @@ Partial Public Class frmPrincipal
             ' No grouping and no parentheses mean the only comma can be a culture's decimal
             ' separator, which is then replaced with a point. Example: 3.5, 4 decimals, width 10
             ' gives "    3.5000". PadLeft never truncates, so wider values widen the field.
-            Return FormatNumber(Valor, Decimales, TriState.True, TriState.False, TriState.False).ToString.PadLeft(PadIzq, " ").ToString.Replace(",", ".")
+            Return FormatNumber(Valor, Decimales, TriState.True, TriState.False, TriState.False).ToString.PadLeft(PadIzq, " ").Replace(",", ".")
 
         Catch ex As Exception
             AppendTextoenColor(rtbxCTDlog, "Error al inicial el proceso: " & ex.Message, Color.Red)
@@ -569,7 +569,7 @@ Partial Public Class frmPrincipal
             Cursor = Cursors.WaitCursor
 
             'Añadimos el Número de ELEMENTOS al control de NumCTDs
-            nudNumCTDsTotal.Value = System.Linq.Enumerable.Count(mvarInfoCTD)
+            nudNumCTDsTotal.Value = mvarInfoCTD.Length
             If cmbCTDactual.Items.Count > 1 Then cmbCTDactual.SelectedIndex = 1
             cmbCTDactual.SelectedIndex = 0
             'Actualizamos los valores conocidos.
@@ -600,7 +600,7 @@ Partial Public Class frmPrincipal
 
             ' An empty array throws here and is caught below.
             respuesta = mvarInfoCTD(0)
-            For indice As Integer = 1 To System.Linq.Enumerable.Count(mvarInfoCTD) - 1
+            For indice As Integer = 1 To mvarInfoCTD.Length - 1
                 respuesta &= vbCrLf & mvarInfoCTD(indice)
             Next
 

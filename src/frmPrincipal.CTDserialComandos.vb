@@ -152,7 +152,7 @@ Partial Public Class frmPrincipal
                     If InStr(UCase(tramaSplited(i)), "DS") > 0 And tramaSplited(i).Length = 2 Then
                         respuesta = tramaSplited(i) + vbCrLf
                         respuesta += "SBE37SMP-ODO-RS232 v6.1.2  SERIAL NO. 55555  " + Automatizar_Formato_Fecha(mvarCTDserialclock, False) + vbCrLf
-                        respuesta += "vMain = " + FormatoNumero(System.Convert.ToDouble(GenAleatorio_Entre(8, 15)), 2, 5) + ", Vlith = " + FormatoNumero(System.Convert.ToDouble(GenAleatorio_Entre(8, 15)), 2, 5) + vbCrLf
+                        respuesta += "vMain = " + FormatoNumero(GenAleatorio_Entre(8, 15), 2, 5) + ", Vlith = " + FormatoNumero(GenAleatorio_Entre(8, 15), 2, 5) + vbCrLf
                         ' Free space is 399457 minus the stored samples, with a negative count
                         ' treated as 0. For example, 1000 samples gives free = 398457.
                         respuesta &= "samplenumber = " & Math.Max(0D, nudCTDserialSampleNumber.Value) & ", free = " & 399457D - Math.Max(0D, nudCTDserialSampleNumber.Value) & vbCrLf
@@ -182,7 +182,7 @@ Partial Public Class frmPrincipal
                         respuesta += "output sound velocity, m/s" + vbCrLf
                         respuesta += "transmit real time data = no" + vbCrLf
                         respuesta += "sync mode = no" + vbCrLf
-                        respuesta += "minimum conductivity frequency = " + FormatoNumero(System.Convert.ToDouble(GenAleatorio_Entre(3000, 3400)), 2, 0) + vbCrLf
+                        respuesta += "minimum conductivity frequency = " + FormatoNumero(GenAleatorio_Entre(3000, 3400), 2, 0) + vbCrLf
                         respuesta += "adaptive pump control enabled" + vbCrLf
                         respuesta += "nTau = 7.0" + vbCrLf
                         respuesta += trmExecuted + vbCrLf
@@ -232,7 +232,7 @@ Partial Public Class frmPrincipal
                             respuesta = tramaSplited(i) + vbCrLf
                             respuesta += Split(muestra, vbTab)(2) + vbCrLf
                             respuesta += trmExecuted + vbCrLf
-                            If Not errorArtificial = True Then
+                            If Not errorArtificial Then
                                 CTDserial_EnviarTramaSerial(respuesta)
                             Else
                                 Dim faltantes As Integer = Generar_Errores_Artificiales(respuesta)
@@ -291,20 +291,19 @@ Partial Public Class frmPrincipal
                                                             End If
                                                             'DATOS
                                                             Dim datosMuestra As String = Split(listaMuestrasCTDSerialSD(h), vbTab)(2)
-                                                            Dim a2 As Integer = 1
                                                             ' Everything from the last comma onward is dropped,
                                                             ' so "12.5,3.1,0.5" is sent as "12.5,3.1". The data
                                                             ' field must contain a comma; with none, InStrRev
                                                             ' gives 0 and Mid gets a negative length, which
                                                             ' throws.
-                                                            Dim b2 As Integer = InStrRev(datosMuestra, ",") - 1
-                                                            datosMuestra = Mid(datosMuestra, a2, b2 - a2 + 1)
+                                                            Dim largoDatos As Integer = InStrRev(datosMuestra, ",") - 1
+                                                            datosMuestra = Mid(datosMuestra, 1, largoDatos)
                                                             respuesta += datosMuestra + vbCrLf
                                                         End If
                                                     End If
                                                 Next
                                                 respuesta += trmExecuted + vbCrLf
-                                                If Not errorArtificial = True Then
+                                                If Not errorArtificial Then
                                                     CTDserial_EnviarTramaSerial(respuesta)
                                                 Else
                                                     Dim faltantes As Integer = Generar_Errores_Artificiales(respuesta)

@@ -100,12 +100,11 @@ Partial Public Class frmPrincipal
             mvarInfoCTDserial = File.ReadAllLines(Ruta, System.Text.Encoding.UTF8)(0)
 
             If IsNothing(mvarInfoCTDserial) Then Exit Sub
-            Dim Cadena As String = mvarInfoCTDserial
 
-            If InStr(Cadena, "#") > 0 Then
+            If InStr(mvarInfoCTDserial, "#") > 0 Then
                 ' The field order must match the writer in
                 ' CTDserial_Actualizar_Configuracion_CTD_Actual, which joins 15 fields with '#'.
-                Dim campos() As String = Split(Cadena, "#")
+                Dim campos() As String = Split(mvarInfoCTDserial, "#")
 
                 ' If a field is missing or fails conversion, this block stops silently: earlier
                 ' controls keep the new values and later ones keep their previous values.
@@ -161,13 +160,11 @@ Partial Public Class frmPrincipal
             ' having no '#'.
             If IsNothing(mvarInfoCTDserial) Then mvarInfoCTDserial = ""
 
-            Dim Linea As String = mvarInfoCTDserial
-
             Dim Ruta As String = My.Application.Info.DirectoryPath & "\" & "config_ctd_serial.txt"
 
             ' False overwrites the file, so it holds only the latest configuration line.
             Using escritor As StreamWriter = New StreamWriter(Ruta, False, System.Text.Encoding.UTF8)
-                escritor.WriteLine(Linea)
+                escritor.WriteLine(mvarInfoCTDserial)
                 escritor.Close()
 
                 If File.Exists(Ruta) = True Then
@@ -301,9 +298,9 @@ Partial Public Class frmPrincipal
 
     Private Sub btnADCPHoraUTC_Click(sender As Object, e As EventArgs) Handles btnADCPHoraUTC.Click
         Try
-            Dim a As DateTime = Now.ToUniversalTime
+            Dim ahoraUTC As DateTime = Now.ToUniversalTime
             ' Rebuilding the Date drops the milliseconds and leaves the Kind Unspecified.
-            mvarADCPclock = New Date(a.Year, a.Month, a.Day, a.Hour, a.Minute, a.Second)
+            mvarADCPclock = New Date(ahoraUTC.Year, ahoraUTC.Month, ahoraUTC.Day, ahoraUTC.Hour, ahoraUTC.Minute, ahoraUTC.Second)
 
         Catch ex As Exception
         End Try
@@ -312,9 +309,8 @@ Partial Public Class frmPrincipal
     Private Sub btnADCPMenos5min_Click(sender As Object, e As EventArgs) Handles btnADCPMenos5min.Click
 
         ' This sets the clock five minutes behind the current UTC time.
-        Dim b As DateTime = Now.AddMinutes(-5.0)
-        Dim a As DateTime = b.ToUniversalTime
-        mvarADCPclock = New Date(a.Year, a.Month, a.Day, a.Hour, a.Minute, a.Second)
+        Dim horaUTC As DateTime = Now.AddMinutes(-5.0).ToUniversalTime
+        mvarADCPclock = New Date(horaUTC.Year, horaUTC.Month, horaUTC.Day, horaUTC.Hour, horaUTC.Minute, horaUTC.Second)
 
     End Sub
 
