@@ -601,18 +601,18 @@ Partial Public Class frmPrincipal
 
     Private Sub CTD_IniciarThread_Procesar(ByVal trama As String)
         Try
-            Dim ftrama As String = trama.Substring(0, trama.LastIndexOf(vbNewLine) + 2)
+            Dim tramaProcesar As String = trama.Substring(0, trama.LastIndexOf(vbNewLine) + 2)
 
             ' The buffer keeps only what follows the last CR LF before the thread starts. Each
             ' complete frame gets its own thread, so two frames can be processed at the same time,
             ' in no guaranteed order.
-            tramaCTD = trama.Substring(ftrama.Length)
-            AppendTextoenColor(rtbxCTDlog, ftrama, Color.Green)
+            tramaCTD = trama.Substring(tramaProcesar.Length)
+            AppendTextoenColor(rtbxCTDlog, tramaProcesar, Color.Green)
 
             Dim hiloProceso As Thread
             hiloProceso = New Thread(AddressOf CTD_Procesar_Trama)
             hiloProceso.SetApartmentState(ApartmentState.STA)
-            hiloProceso.Start(ftrama)
+            hiloProceso.Start(tramaProcesar)
 
         Catch ex As Exception
             AppendTextoenColor(rtbxCTDlog, "Error al inicial el proceso: " & Err.Description, Color.Red)

@@ -75,7 +75,7 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Public Function GenAleatorio_Entre(ByVal ValorIni As Decimal, ByVal ValorFin As Decimal) As Decimal
         Try
-            Return ((r.NextDouble * (ValorFin - ValorIni)) + ValorIni)
+            Return ((aleatorio.NextDouble * (ValorFin - ValorIni)) + ValorIni)
         Catch ex As Exception
             Return 0
         End Try
@@ -191,17 +191,17 @@ Partial Public Class frmPrincipal
 
     Private Sub CTDserial_IniciarThread_Procesar(ByVal trama As String)
         Try
-            Dim tramInt As String = trama.Substring(0, trama.LastIndexOf(vbCrLf) + 2)
+            Dim tramaProcesar As String = trama.Substring(0, trama.LastIndexOf(vbCrLf) + 2)
             ' Before the worker starts, the buffer keeps only what follows the last CRLF, so it
-            ' begins the next frame. The copy in tramInt is what gets processed.
-            tramaCTDs = trama.Substring(tramInt.Length)
+            ' begins the next frame. The copy in tramaProcesar is what gets processed.
+            tramaCTDs = trama.Substring(tramaProcesar.Length)
 
-            AppendTextoenColor(rtbxCTDSerialLog, tramInt, Color.Green)
+            AppendTextoenColor(rtbxCTDSerialLog, tramaProcesar, Color.Green)
 
             ' Each frame gets its own STA thread, so this receive handler returns without waiting.
             Dim hiloProceso As Threading.Thread = New Threading.Thread(AddressOf CTDserial_Procesar_Trama)
             hiloProceso.SetApartmentState(ApartmentState.STA)
-            hiloProceso.Start(tramInt)
+            hiloProceso.Start(tramaProcesar)
         Catch ex As Exception
             AppendTextoenColor(rtbxCTDSerialLog, "Error al inicial el proceso: " + Err.Description, Color.Red)
         End Try

@@ -27,7 +27,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' One Random instance is shared by the whole form.
     ''' </summary>
-    Dim r As New System.Random
+    Dim aleatorio As New System.Random
 
     'SERIAL
 
