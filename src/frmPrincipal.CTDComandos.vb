@@ -169,7 +169,7 @@ Partial Public Class frmPrincipal
 
                                                     ' STARTLATER carries no time of its own. It reuses
                                                     ' whatever dtpCTDStartDateTime already holds.
-                                                    Me.chkCTDStarLater.Checked = True
+                                                    Me.chkCTDStartLater.Checked = True
                                                     Dim ctdid As Integer = cmbCTDactual.SelectedIndex
                                                     Me.mvarCTDStartLater(ctdid) = True
 
@@ -333,7 +333,7 @@ Partial Public Class frmPrincipal
                                                 End If
 
                                                 If InStr(UCase(comando), "OUTPUTOX") > 0 Then
-                                                    Me.chkCTDOuputOx.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
+                                                    Me.chkCTDOutputOx.Checked = IIf(Split(comando, "=")(1) = "Y", True, False)
                                                     is_writeProcess = True
                                                 End If
 
@@ -406,7 +406,7 @@ Partial Public Class frmPrincipal
                                                 ' When logging is on but neither start-later nor
                                                 ' sampling has begun, no logging-state line is
                                                 ' written.
-                                                If Me.chkCTDStarLater.Checked Then
+                                                If Me.chkCTDStartLater.Checked Then
                                                     trmSolicitudTemporalDS &= "not logging, waiting to start at " & Automatizar_Formato_Fecha(Me.dtpCTDSiguienteTomaDeMuestras.Value, False) & vbNewLine
                                                 Else
                                                     If Me.mvarCTDComenzadoTomaMuestras(cmbCTDactual.SelectedIndex) Then
@@ -487,7 +487,7 @@ Partial Public Class frmPrincipal
 
                                                 Me.chkCTDEncendido.Checked = False
                                                 Me.chkCTDEncendido.ForeColor = Color.Red
-                                                Me.chkCTDStarLater.Checked = False
+                                                Me.chkCTDStartLater.Checked = False
                                                 ' This literal reads the same whether parsed
                                                 ' day-first or month-first.
                                                 dtpCTDStartDateTime.Value = "01/01/1999 00:00:00"

@@ -396,7 +396,7 @@ Partial Public Class frmPrincipal
                         nudCTDCondUnits.Value = nmInCadena(6)
                         chkCTDOutputPres.Checked = nmInCadena(7)
                         nudCTDPresUnit.Value = nmInCadena(8)
-                        chkCTDOuputOx.Checked = nmInCadena(9)
+                        chkCTDOutputOx.Checked = nmInCadena(9)
                         nudCTDOxUnits.Value = nmInCadena(10)
                         chkCTDOutputSal.Checked = nmInCadena(11)
                         chkCTDOutputSV.Checked = nmInCadena(12)
@@ -416,7 +416,7 @@ Partial Public Class frmPrincipal
                     nudCTDCondUnits.Value = 0
                     chkCTDOutputPres.Checked = False
                     nudCTDPresUnit.Value = 0
-                    chkCTDOuputOx.Checked = False
+                    chkCTDOutputOx.Checked = False
                     nudCTDOxUnits.Value = 0
                     chkCTDOutputSal.Checked = False
                     chkCTDOutputSV.Checked = False
@@ -436,9 +436,9 @@ Partial Public Class frmPrincipal
                 End Try
 
                 Try
-                    chkCTDStarLater.Checked = mvarCTDStartLater(isIndex)
+                    chkCTDStartLater.Checked = mvarCTDStartLater(isIndex)
                 Catch ex As Exception
-                    chkCTDStarLater.Checked = False
+                    chkCTDStartLater.Checked = False
                 End Try
 
                 Try
@@ -477,7 +477,7 @@ Partial Public Class frmPrincipal
                 nudCTDCondUnits.Value = 0
                 chkCTDOutputPres.Checked = False
                 nudCTDPresUnit.Value = 0
-                chkCTDOuputOx.Checked = False
+                chkCTDOutputOx.Checked = False
                 nudCTDOxUnits.Value = 0
                 chkCTDOutputSal.Checked = False
                 chkCTDOutputSV.Checked = False
@@ -490,7 +490,7 @@ Partial Public Class frmPrincipal
                 Try
                     dtpCTDSiguienteTomaDeMuestras.Value = "01/01/1999 00:00:00"
                     dtpCTDStartDateTime.Value = "01/01/1999 00:00:00"
-                    chkCTDStarLater.Checked = False
+                    chkCTDStartLater.Checked = False
                     chkCTDEncendido.Checked = False
                 Catch ex As Exception
                 End Try
@@ -510,7 +510,7 @@ Partial Public Class frmPrincipal
             ' Scheduling needs all three: a start date later than the 1999 default, "start later"
             ' checked, and an interval over 5. Otherwise nothing changes and nothing is logged.
             If dtpCTDStartDateTime.Value.Year > 1999 Then
-                If chkCTDStarLater.Checked = True Then
+                If chkCTDStartLater.Checked = True Then
                     If nudCTDSampleIntervalInductivo.Value > 5 Then
                         'Sabemos que esiste primera fecha y intervalo de lectura. Entonces nos encargamos
                         'de calcular cuando será la primera muestra luego.
@@ -652,7 +652,7 @@ Partial Public Class frmPrincipal
                 nudCTDCondUnits.Value & "#" &
                 chkCTDOutputPres.Checked & "#" &
                 nudCTDPresUnit.Value & "#" &
-                chkCTDOuputOx.Checked & "#" &
+                chkCTDOutputOx.Checked & "#" &
                 nudCTDOxUnits.Value & "#" &
                 chkCTDOutputSal.Checked & "#" &
                 chkCTDOutputSV.Checked & "#" &

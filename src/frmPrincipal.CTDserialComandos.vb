@@ -79,14 +79,14 @@ Partial Public Class frmPrincipal
 
                             'START LATER
                             If InStr(UCase(tramaSplited(i)), "STARTLATER") > 0 Then
-                                chkCTDserialStarLater.Checked = True
+                                chkCTDserialStartLater.Checked = True
                                 mvarCTDSerialStartLater = True
                                 'CALCULAR EL PRIMER BARRIDO
                                 CTDserial_Calcular_Primer_Barrido()
                                 Dim newDate As String = Automatizar_Formato_Fecha(dtpCTDserialStartDateTime.Value, False)
                                 ' The announced start is whatever the date picker holds, either
                                 ' from an earlier StartDateTime or the reset value left by Stop.
-                                CTDserial_EnviarTramaSerial(tramaSplited(i) & vbCrLf & "<!--start logging at = " & newDate & ", sample interval = " & nudCTDserialSampleIntervalInductivo.Value & " seconds-->" & vbCrLf & trmExecuted & vbCrLf)
+                                CTDserial_EnviarTramaSerial(tramaSplited(i) & vbCrLf & "<!--start logging at = " & newDate & ", sample interval = " & nudCTDserialSampleInterval.Value & " seconds-->" & vbCrLf & trmExecuted & vbCrLf)
                                 procesado = True
                             End If
                         Else
@@ -116,7 +116,7 @@ Partial Public Class frmPrincipal
                                 ' NumericUpDown.Value throws if the text is not numeric or is
                                 ' outside the control's Minimum/Maximum. The Catch then aborts the
                                 ' remaining frames.
-                                nudCTDserialSampleIntervalInductivo.Value = Split(tramaSplited(i), "=")(1)
+                                nudCTDserialSampleInterval.Value = Split(tramaSplited(i), "=")(1)
                                 ' Changing the interval moves the first sample time, so it is
                                 ' recomputed as well.
                                 CTDserial_Calcular_Primer_Barrido()
@@ -132,7 +132,7 @@ Partial Public Class frmPrincipal
                             If InStr(UCase(tramaSplited(i)), "SETCONDUNITS") > 0 Then nudCTDserialCondUnits.Value = Split(tramaSplited(i), "=")(1) : procesado = True
                             If InStr(UCase(tramaSplited(i)), "OUTPUTPRESS") > 0 Then chkCTDserialOutputPres.Checked = IIf(Split(tramaSplited(i), "=")(1) = "Y", True, False) : procesado = True
                             If InStr(UCase(tramaSplited(i)), "SETPRESSUNITS") > 0 Then nudCTDserialPresUnit.Value = Split(tramaSplited(i), "=")(1) : procesado = True
-                            If InStr(UCase(tramaSplited(i)), "OUTPUTOX") > 0 Then chkCTDserialOuputOx.Checked = IIf(Split(tramaSplited(i), "=")(1) = "Y", True, False) : procesado = True
+                            If InStr(UCase(tramaSplited(i)), "OUTPUTOX") > 0 Then chkCTDserialOutputOx.Checked = IIf(Split(tramaSplited(i), "=")(1) = "Y", True, False) : procesado = True
                             If InStr(UCase(tramaSplited(i)), "SETOXUNITS") > 0 Then nudCTDserialOxUnits.Value = Split(tramaSplited(i), "=")(1) : procesado = True
                             If InStr(UCase(tramaSplited(i)), "OUTPUTSAL") > 0 Then chkCTDserialOutputSal.Checked = IIf(Split(tramaSplited(i), "=")(1) = "Y", True, False) : procesado = True
                             If InStr(UCase(tramaSplited(i)), "OUTPUTSV") > 0 Then chkCTDserialOutputSV.Checked = IIf(Split(tramaSplited(i), "=")(1) = "Y", True, False) : procesado = True
@@ -159,7 +159,7 @@ Partial Public Class frmPrincipal
                         ' When powered on but neither waiting to start nor logging yet, no
                         ' logging-state line is sent at all.
                         If chkCTDSerialEncendido.Checked Then
-                            If chkCTDserialStarLater.Checked Then
+                            If chkCTDserialStartLater.Checked Then
                                 respuesta += "not logging, waiting to start at " + Automatizar_Formato_Fecha(dtpCTDSerialSiguienteTomaDeMuestras.Value, False) + vbCrLf
                             ElseIf mvarCTDSerialComenzadoTomaMuestras Then
                                 respuesta += "logging data" + vbCrLf
@@ -167,7 +167,7 @@ Partial Public Class frmPrincipal
                         Else
                             respuesta += "not logging, stop command" + vbCrLf
                         End If
-                        respuesta &= "sample interval = " & nudCTDserialSampleIntervalInductivo.Value & " seconds" & vbCrLf
+                        respuesta &= "sample interval = " & nudCTDserialSampleInterval.Value & " seconds" & vbCrLf
                         ' Data format 0 reports Raw; any other value reports converted
                         ' engineering.
                         respuesta = respuesta & "data format = " & IIf(nudCTDserialOutputFormat.Value = 0, "Raw", "converted engineering") & vbCrLf
@@ -203,7 +203,7 @@ Partial Public Class frmPrincipal
                         If Not errorArtificial Then
                             chkCTDSerialEncendido.Checked = False
                             chkCTDSerialEncendido.ForeColor = Color.Red
-                            chkCTDserialStarLater.Checked = False
+                            chkCTDserialStartLater.Checked = False
                             ' 01/01/1999 is the cleared value for the start and next-sample times.
                             ' Day and month are both 1, so the culture's date order does not
                             ' change it.

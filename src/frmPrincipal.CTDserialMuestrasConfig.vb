@@ -25,7 +25,7 @@ Partial Public Class frmPrincipal
 
             ' The frame keeps the time this sample was due. The next due time is that time plus
             ' the interval in seconds, e.g. 12:00:00 + 30 → 12:00:30.
-            dtpCTDSerialSiguienteTomaDeMuestras.Value = dtpCTDSerialSiguienteTomaDeMuestras.Value.AddSeconds(nudCTDserialSampleIntervalInductivo.Value)
+            dtpCTDSerialSiguienteTomaDeMuestras.Value = dtpCTDSerialSiguienteTomaDeMuestras.Value.AddSeconds(nudCTDserialSampleInterval.Value)
             mvarCTDSerialProxMuestra = dtpCTDSerialSiguienteTomaDeMuestras.Value
 
             ' Clearing the flag lets a later clock check take the next sample.
@@ -60,8 +60,8 @@ Partial Public Class frmPrincipal
             ' The setup runs only for a start date from 2000 on, with Start Later checked and an
             ' interval above 5 s. Otherwise nothing changes and nothing is logged.
             If dtpCTDserialStartDateTime.Value.Year > 1999 Then 'Chequear Fecha de Puesta en Marcha Mayor/Igual a 01/01/2000
-                If chkCTDserialStarLater.Checked Then 'No hay que realizar ningún muestreo inicial
-                    If nudCTDserialSampleIntervalInductivo.Value > 5 Then 'Chequear Frecuencia Mayor a 5 Segundos
+                If chkCTDserialStartLater.Checked Then 'No hay que realizar ningún muestreo inicial
+                    If nudCTDserialSampleInterval.Value > 5 Then 'Chequear Frecuencia Mayor a 5 Segundos
                         chkCTDSerialEncendido.Checked = True
                         chkCTDSerialEncendido.ForeColor = Color.ForestGreen
                         mvarCTDSerialEncendido = True
@@ -110,7 +110,7 @@ Partial Public Class frmPrincipal
                 ' controls keep the new values and later ones keep their previous values.
                 Try
                     chkCTDserialPumpControl.Checked = campos(0)
-                    nudCTDserialSampleIntervalInductivo.Value = campos(1)
+                    nudCTDserialSampleInterval.Value = campos(1)
                     nudCTDserialOutputFormat.Value = campos(2)
                     chkCTDserialOutputTemp.Checked = campos(3)
                     nudCTDserialTempUnit.Value = campos(4)
@@ -118,7 +118,7 @@ Partial Public Class frmPrincipal
                     nudCTDserialCondUnits.Value = campos(6)
                     chkCTDserialOutputPres.Checked = campos(7)
                     nudCTDserialPresUnit.Value = campos(8)
-                    chkCTDserialOuputOx.Checked = campos(9)
+                    chkCTDserialOutputOx.Checked = campos(9)
                     nudCTDserialOxUnits.Value = campos(10)
                     chkCTDserialOutputSal.Checked = campos(11)
                     chkCTDserialOutputSV.Checked = campos(12)
@@ -131,7 +131,7 @@ Partial Public Class frmPrincipal
                 ' Setting a NumericUpDown to 0 throws if 0 is below its Minimum; the outer handler
                 ' then logs the error.
                 chkCTDserialPumpControl.Checked = False
-                nudCTDserialSampleIntervalInductivo.Value = 0
+                nudCTDserialSampleInterval.Value = 0
                 nudCTDserialOutputFormat.Value = 0
                 chkCTDserialOutputTemp.Checked = False
                 nudCTDserialTempUnit.Value = 0
@@ -139,7 +139,7 @@ Partial Public Class frmPrincipal
                 nudCTDserialCondUnits.Value = 0
                 chkCTDserialOutputPres.Checked = False
                 nudCTDserialPresUnit.Value = 0
-                chkCTDserialOuputOx.Checked = False
+                chkCTDserialOutputOx.Checked = False
                 nudCTDserialOxUnits.Value = 0
                 chkCTDserialOutputSal.Checked = False
                 chkCTDserialOutputSV.Checked = False
@@ -189,7 +189,7 @@ Partial Public Class frmPrincipal
             ' Booleans become "True"/"False" and decimals use the current culture, e.g.
             ' "True#10#0#True#0#...#42". Field 14 is the sample number, so it carries over to the
             ' next load.
-            mvarInfoCTDserial = chkCTDserialPumpControl.Checked & "#" & nudCTDserialSampleIntervalInductivo.Value & "#" & nudCTDserialOutputFormat.Value & "#" & chkCTDserialOutputTemp.Checked & "#" & nudCTDserialTempUnit.Value & "#" & chkCTDserialOutputCond.Checked & "#" & nudCTDserialCondUnits.Value & "#" & chkCTDserialOutputPres.Checked & "#" & nudCTDserialPresUnit.Value & "#" & chkCTDserialOuputOx.Checked & "#" & nudCTDserialOxUnits.Value & "#" & chkCTDserialOutputSal.Checked & "#" & chkCTDserialOutputSV.Checked & "#" & chkCTDserialTxSampleNum.Checked & "#" & nudCTDserialSampleNumber.Value
+            mvarInfoCTDserial = chkCTDserialPumpControl.Checked & "#" & nudCTDserialSampleInterval.Value & "#" & nudCTDserialOutputFormat.Value & "#" & chkCTDserialOutputTemp.Checked & "#" & nudCTDserialTempUnit.Value & "#" & chkCTDserialOutputCond.Checked & "#" & nudCTDserialCondUnits.Value & "#" & chkCTDserialOutputPres.Checked & "#" & nudCTDserialPresUnit.Value & "#" & chkCTDserialOutputOx.Checked & "#" & nudCTDserialOxUnits.Value & "#" & chkCTDserialOutputSal.Checked & "#" & chkCTDserialOutputSV.Checked & "#" & chkCTDserialTxSampleNum.Checked & "#" & nudCTDserialSampleNumber.Value
             CTDserial_GuardarFicheroConfig()
         Catch ex As Exception
             AppendTextoenColor(rtbxCTDSerialLog, "Error al inicial el proceso: " & ex.Message, Color.Red)

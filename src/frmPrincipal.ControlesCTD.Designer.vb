@@ -68,6 +68,6 @@ Partial Class frmPrincipal
     Friend WithEvents chkCTDOutputTemp As System.Windows.Forms.CheckBox
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
     Friend WithEvents nudCTDOutputFormat As System.Windows.Forms.NumericUpDown
-    Friend WithEvents chkCTDOuputOx As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCTDOutputOx As System.Windows.Forms.CheckBox
     Friend WithEvents chkCTDTxSampleNum As System.Windows.Forms.CheckBox
 End Class

@@ -3,7 +3,7 @@ Partial Class frmPrincipal
 
     Friend WithEvents chkCTDOutputSV As CheckBox
     Friend WithEvents chkCTDOutputSal As CheckBox
-    Friend WithEvents chkCTDStarLater As CheckBox
+    Friend WithEvents chkCTDStartLater As CheckBox
     Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
     Friend WithEvents dtpCTDSiguienteTomaDeMuestras As DateTimePicker
@@ -36,10 +36,10 @@ Partial Class frmPrincipal
     Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
     Friend WithEvents dtpCTDSerialSiguienteTomaDeMuestras As DateTimePicker
     Friend WithEvents dtpCTDserialStartDateTime As DateTimePicker
-    Friend WithEvents chkCTDserialStarLater As CheckBox
+    Friend WithEvents chkCTDserialStartLater As CheckBox
     Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents nudCTDserialSampleIntervalInductivo As NumericUpDown
+    Friend WithEvents nudCTDserialSampleInterval As NumericUpDown
     Friend WithEvents chkCTDserialOutputSal As CheckBox
     Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX

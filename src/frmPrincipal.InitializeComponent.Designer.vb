@@ -130,7 +130,7 @@ Partial Public Class frmPrincipal
         Me.dtpCTDSiguienteTomaDeMuestras = New System.Windows.Forms.DateTimePicker()
         Me.dtpCTDStartDateTime = New System.Windows.Forms.DateTimePicker()
         Me.chkCTDSetEnableFullPwrTx = New System.Windows.Forms.CheckBox()
-        Me.chkCTDStarLater = New System.Windows.Forms.CheckBox()
+        Me.chkCTDStartLater = New System.Windows.Forms.CheckBox()
         Me.LabelX11 = New DevComponents.DotNetBar.LabelX()
         Me.LabelX10 = New DevComponents.DotNetBar.LabelX()
         Me.nudCTDSampleIntervalInductivo = New System.Windows.Forms.NumericUpDown()
@@ -174,7 +174,7 @@ Partial Public Class frmPrincipal
         Me.Label34 = New System.Windows.Forms.Label()
         Me.Label33 = New System.Windows.Forms.Label()
         Me.nudNumCTDsTotal = New System.Windows.Forms.NumericUpDown()
-        Me.chkCTDOuputOx = New System.Windows.Forms.CheckBox()
+        Me.chkCTDOutputOx = New System.Windows.Forms.CheckBox()
         Me.tabCTDserial = New System.Windows.Forms.TabPage()
         Me.chkCTDserialVerLogEnCTDinductivo = New System.Windows.Forms.CheckBox()
         Me.rtbxCTDSerialLog = New System.Windows.Forms.RichTextBox()
@@ -186,10 +186,10 @@ Partial Public Class frmPrincipal
         Me.LabelX16 = New DevComponents.DotNetBar.LabelX()
         Me.dtpCTDSerialSiguienteTomaDeMuestras = New System.Windows.Forms.DateTimePicker()
         Me.dtpCTDserialStartDateTime = New System.Windows.Forms.DateTimePicker()
-        Me.chkCTDserialStarLater = New System.Windows.Forms.CheckBox()
+        Me.chkCTDserialStartLater = New System.Windows.Forms.CheckBox()
         Me.LabelX17 = New DevComponents.DotNetBar.LabelX()
         Me.LabelX18 = New DevComponents.DotNetBar.LabelX()
-        Me.nudCTDserialSampleIntervalInductivo = New System.Windows.Forms.NumericUpDown()
+        Me.nudCTDserialSampleInterval = New System.Windows.Forms.NumericUpDown()
         Me.chkCTDserialOutputSal = New System.Windows.Forms.CheckBox()
         Me.LabelX19 = New DevComponents.DotNetBar.LabelX()
         Me.LabelX20 = New DevComponents.DotNetBar.LabelX()
@@ -219,7 +219,7 @@ Partial Public Class frmPrincipal
         Me.cmbCTDSerialVelocidad = New System.Windows.Forms.ComboBox()
         Me.cmbCTDSerialPuertos = New System.Windows.Forms.ComboBox()
         Me.lblCTDSerialClock = New System.Windows.Forms.Label()
-        Me.chkCTDserialOuputOx = New System.Windows.Forms.CheckBox()
+        Me.chkCTDserialOutputOx = New System.Windows.Forms.CheckBox()
         Me.lnkRefrescarPuertos = New System.Windows.Forms.LinkLabel()
         Me.SerialADCP = New System.IO.Ports.SerialPort(Me.components)
         Me.tmrClock = New System.Windows.Forms.Timer(Me.components)
@@ -280,7 +280,7 @@ Partial Public Class frmPrincipal
         CType(Me.nudNumCTDsTotal, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.tabCTDserial.SuspendLayout()
         CType(Me.nudCTDserialSampleNumber, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nudCTDserialSampleIntervalInductivo, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nudCTDserialSampleInterval, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.nudCTDserialOxUnits, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.nudCTDserialPresUnit, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.nudCTDserialTempUnit, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1488,7 +1488,7 @@ Partial Public Class frmPrincipal
         Me.tabCTD.Controls.Add(Me.dtpCTDSiguienteTomaDeMuestras)
         Me.tabCTD.Controls.Add(Me.dtpCTDStartDateTime)
         Me.tabCTD.Controls.Add(Me.chkCTDSetEnableFullPwrTx)
-        Me.tabCTD.Controls.Add(Me.chkCTDStarLater)
+        Me.tabCTD.Controls.Add(Me.chkCTDStartLater)
         Me.tabCTD.Controls.Add(Me.LabelX11)
         Me.tabCTD.Controls.Add(Me.LabelX10)
         Me.tabCTD.Controls.Add(Me.nudCTDSampleIntervalInductivo)
@@ -1532,7 +1532,7 @@ Partial Public Class frmPrincipal
         Me.tabCTD.Controls.Add(Me.Label34)
         Me.tabCTD.Controls.Add(Me.Label33)
         Me.tabCTD.Controls.Add(Me.nudNumCTDsTotal)
-        Me.tabCTD.Controls.Add(Me.chkCTDOuputOx)
+        Me.tabCTD.Controls.Add(Me.chkCTDOutputOx)
         Me.tabCTD.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!)
         Me.tabCTD.Location = New System.Drawing.Point(4, 22)
         Me.tabCTD.Name = "tabCTD"
@@ -1808,20 +1808,20 @@ Partial Public Class frmPrincipal
         Me.chkCTDSetEnableFullPwrTx.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.chkCTDSetEnableFullPwrTx.UseVisualStyleBackColor = False
         '
-        'chkCTDStarLater
+        'chkCTDStartLater
         '
-        Me.chkCTDStarLater.AutoSize = True
-        Me.chkCTDStarLater.BackColor = System.Drawing.Color.Transparent
-        Me.chkCTDStarLater.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.chkCTDStarLater.Font = New System.Drawing.Font("Century Gothic", 10.2!)
-        Me.chkCTDStarLater.ForeColor = System.Drawing.Color.Black
-        Me.chkCTDStarLater.Location = New System.Drawing.Point(494, 245)
-        Me.chkCTDStarLater.Name = "chkCTDStarLater"
-        Me.chkCTDStarLater.Size = New System.Drawing.Size(108, 23)
-        Me.chkCTDStarLater.TabIndex = 182
-        Me.chkCTDStarLater.Text = "START LATER:"
-        Me.chkCTDStarLater.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.chkCTDStarLater.UseVisualStyleBackColor = False
+        Me.chkCTDStartLater.AutoSize = True
+        Me.chkCTDStartLater.BackColor = System.Drawing.Color.Transparent
+        Me.chkCTDStartLater.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.chkCTDStartLater.Font = New System.Drawing.Font("Century Gothic", 10.2!)
+        Me.chkCTDStartLater.ForeColor = System.Drawing.Color.Black
+        Me.chkCTDStartLater.Location = New System.Drawing.Point(494, 245)
+        Me.chkCTDStartLater.Name = "chkCTDStartLater"
+        Me.chkCTDStartLater.Size = New System.Drawing.Size(108, 23)
+        Me.chkCTDStartLater.TabIndex = 182
+        Me.chkCTDStartLater.Text = "START LATER:"
+        Me.chkCTDStartLater.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.chkCTDStartLater.UseVisualStyleBackColor = False
         '
         'LabelX11
         '
@@ -2351,19 +2351,19 @@ Partial Public Class frmPrincipal
         Me.nudNumCTDsTotal.Size = New System.Drawing.Size(56, 23)
         Me.nudNumCTDsTotal.TabIndex = 54
         '
-        'chkCTDOuputOx
+        'chkCTDOutputOx
         '
-        Me.chkCTDOuputOx.AutoSize = True
-        Me.chkCTDOuputOx.BackColor = System.Drawing.Color.Transparent
-        Me.chkCTDOuputOx.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.chkCTDOuputOx.Font = New System.Drawing.Font("Century Gothic", 10.2!)
-        Me.chkCTDOuputOx.ForeColor = System.Drawing.Color.Black
-        Me.chkCTDOuputOx.Location = New System.Drawing.Point(151, 467)
-        Me.chkCTDOuputOx.Name = "chkCTDOuputOx"
-        Me.chkCTDOuputOx.Size = New System.Drawing.Size(101, 23)
-        Me.chkCTDOuputOx.TabIndex = 172
-        Me.chkCTDOuputOx.Text = "Output Ox"
-        Me.chkCTDOuputOx.UseVisualStyleBackColor = False
+        Me.chkCTDOutputOx.AutoSize = True
+        Me.chkCTDOutputOx.BackColor = System.Drawing.Color.Transparent
+        Me.chkCTDOutputOx.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.chkCTDOutputOx.Font = New System.Drawing.Font("Century Gothic", 10.2!)
+        Me.chkCTDOutputOx.ForeColor = System.Drawing.Color.Black
+        Me.chkCTDOutputOx.Location = New System.Drawing.Point(151, 467)
+        Me.chkCTDOutputOx.Name = "chkCTDOutputOx"
+        Me.chkCTDOutputOx.Size = New System.Drawing.Size(101, 23)
+        Me.chkCTDOutputOx.TabIndex = 172
+        Me.chkCTDOutputOx.Text = "Output Ox"
+        Me.chkCTDOutputOx.UseVisualStyleBackColor = False
         '
         'tabCTDserial
         '
@@ -2377,10 +2377,10 @@ Partial Public Class frmPrincipal
         Me.tabCTDserial.Controls.Add(Me.LabelX16)
         Me.tabCTDserial.Controls.Add(Me.dtpCTDSerialSiguienteTomaDeMuestras)
         Me.tabCTDserial.Controls.Add(Me.dtpCTDserialStartDateTime)
-        Me.tabCTDserial.Controls.Add(Me.chkCTDserialStarLater)
+        Me.tabCTDserial.Controls.Add(Me.chkCTDserialStartLater)
         Me.tabCTDserial.Controls.Add(Me.LabelX17)
         Me.tabCTDserial.Controls.Add(Me.LabelX18)
-        Me.tabCTDserial.Controls.Add(Me.nudCTDserialSampleIntervalInductivo)
+        Me.tabCTDserial.Controls.Add(Me.nudCTDserialSampleInterval)
         Me.tabCTDserial.Controls.Add(Me.chkCTDserialOutputSal)
         Me.tabCTDserial.Controls.Add(Me.LabelX19)
         Me.tabCTDserial.Controls.Add(Me.LabelX20)
@@ -2410,7 +2410,7 @@ Partial Public Class frmPrincipal
         Me.tabCTDserial.Controls.Add(Me.cmbCTDSerialVelocidad)
         Me.tabCTDserial.Controls.Add(Me.cmbCTDSerialPuertos)
         Me.tabCTDserial.Controls.Add(Me.lblCTDSerialClock)
-        Me.tabCTDserial.Controls.Add(Me.chkCTDserialOuputOx)
+        Me.tabCTDserial.Controls.Add(Me.chkCTDserialOutputOx)
         Me.tabCTDserial.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!)
         Me.tabCTDserial.Location = New System.Drawing.Point(4, 22)
         Me.tabCTDserial.Name = "tabCTDserial"
@@ -2555,20 +2555,20 @@ Partial Public Class frmPrincipal
         Me.dtpCTDserialStartDateTime.TabIndex = 231
         Me.dtpCTDserialStartDateTime.Value = New Date(1999, 1, 1, 0, 0, 0, 0)
         '
-        'chkCTDserialStarLater
+        'chkCTDserialStartLater
         '
-        Me.chkCTDserialStarLater.AutoSize = True
-        Me.chkCTDserialStarLater.BackColor = System.Drawing.Color.Transparent
-        Me.chkCTDserialStarLater.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.chkCTDserialStarLater.Font = New System.Drawing.Font("Century Gothic", 10.2!)
-        Me.chkCTDserialStarLater.ForeColor = System.Drawing.Color.Black
-        Me.chkCTDserialStarLater.Location = New System.Drawing.Point(490, 192)
-        Me.chkCTDserialStarLater.Name = "chkCTDserialStarLater"
-        Me.chkCTDserialStarLater.Size = New System.Drawing.Size(108, 23)
-        Me.chkCTDserialStarLater.TabIndex = 229
-        Me.chkCTDserialStarLater.Text = "START LATER:"
-        Me.chkCTDserialStarLater.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.chkCTDserialStarLater.UseVisualStyleBackColor = False
+        Me.chkCTDserialStartLater.AutoSize = True
+        Me.chkCTDserialStartLater.BackColor = System.Drawing.Color.Transparent
+        Me.chkCTDserialStartLater.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.chkCTDserialStartLater.Font = New System.Drawing.Font("Century Gothic", 10.2!)
+        Me.chkCTDserialStartLater.ForeColor = System.Drawing.Color.Black
+        Me.chkCTDserialStartLater.Location = New System.Drawing.Point(490, 192)
+        Me.chkCTDserialStartLater.Name = "chkCTDserialStartLater"
+        Me.chkCTDserialStartLater.Size = New System.Drawing.Size(108, 23)
+        Me.chkCTDserialStartLater.TabIndex = 229
+        Me.chkCTDserialStartLater.Text = "START LATER:"
+        Me.chkCTDserialStartLater.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.chkCTDserialStartLater.UseVisualStyleBackColor = False
         '
         'LabelX17
         '
@@ -2600,16 +2600,16 @@ Partial Public Class frmPrincipal
         Me.LabelX18.TabIndex = 227
         Me.LabelX18.Text = "Fecha sensor:"
         '
-        'nudCTDserialSampleIntervalInductivo
+        'nudCTDserialSampleInterval
         '
-        Me.nudCTDserialSampleIntervalInductivo.BackColor = System.Drawing.Color.White
-        Me.nudCTDserialSampleIntervalInductivo.Font = New System.Drawing.Font("Century Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.nudCTDserialSampleIntervalInductivo.ForeColor = System.Drawing.Color.Black
-        Me.nudCTDserialSampleIntervalInductivo.Location = New System.Drawing.Point(233, 197)
-        Me.nudCTDserialSampleIntervalInductivo.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
-        Me.nudCTDserialSampleIntervalInductivo.Name = "nudCTDserialSampleIntervalInductivo"
-        Me.nudCTDserialSampleIntervalInductivo.Size = New System.Drawing.Size(70, 23)
-        Me.nudCTDserialSampleIntervalInductivo.TabIndex = 205
+        Me.nudCTDserialSampleInterval.BackColor = System.Drawing.Color.White
+        Me.nudCTDserialSampleInterval.Font = New System.Drawing.Font("Century Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.nudCTDserialSampleInterval.ForeColor = System.Drawing.Color.Black
+        Me.nudCTDserialSampleInterval.Location = New System.Drawing.Point(233, 197)
+        Me.nudCTDserialSampleInterval.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
+        Me.nudCTDserialSampleInterval.Name = "nudCTDserialSampleInterval"
+        Me.nudCTDserialSampleInterval.Size = New System.Drawing.Size(70, 23)
+        Me.nudCTDserialSampleInterval.TabIndex = 205
         '
         'chkCTDserialOutputSal
         '
@@ -2984,19 +2984,19 @@ Partial Public Class frmPrincipal
         Me.lblCTDSerialClock.TabIndex = 196
         Me.lblCTDSerialClock.Text = "01/01/2020 00:00:00"
         '
-        'chkCTDserialOuputOx
+        'chkCTDserialOutputOx
         '
-        Me.chkCTDserialOuputOx.AutoSize = True
-        Me.chkCTDserialOuputOx.BackColor = System.Drawing.Color.Transparent
-        Me.chkCTDserialOuputOx.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.chkCTDserialOuputOx.Font = New System.Drawing.Font("Century Gothic", 10.2!)
-        Me.chkCTDserialOuputOx.ForeColor = System.Drawing.Color.Black
-        Me.chkCTDserialOuputOx.Location = New System.Drawing.Point(147, 414)
-        Me.chkCTDserialOuputOx.Name = "chkCTDserialOuputOx"
-        Me.chkCTDserialOuputOx.Size = New System.Drawing.Size(101, 23)
-        Me.chkCTDserialOuputOx.TabIndex = 222
-        Me.chkCTDserialOuputOx.Text = "Output Ox"
-        Me.chkCTDserialOuputOx.UseVisualStyleBackColor = False
+        Me.chkCTDserialOutputOx.AutoSize = True
+        Me.chkCTDserialOutputOx.BackColor = System.Drawing.Color.Transparent
+        Me.chkCTDserialOutputOx.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.chkCTDserialOutputOx.Font = New System.Drawing.Font("Century Gothic", 10.2!)
+        Me.chkCTDserialOutputOx.ForeColor = System.Drawing.Color.Black
+        Me.chkCTDserialOutputOx.Location = New System.Drawing.Point(147, 414)
+        Me.chkCTDserialOutputOx.Name = "chkCTDserialOutputOx"
+        Me.chkCTDserialOutputOx.Size = New System.Drawing.Size(101, 23)
+        Me.chkCTDserialOutputOx.TabIndex = 222
+        Me.chkCTDserialOutputOx.Text = "Output Ox"
+        Me.chkCTDserialOutputOx.UseVisualStyleBackColor = False
         '
         'lnkRefrescarPuertos
         '
@@ -3114,7 +3114,7 @@ Partial Public Class frmPrincipal
         Me.tabCTDserial.ResumeLayout(False)
         Me.tabCTDserial.PerformLayout()
         CType(Me.nudCTDserialSampleNumber, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nudCTDserialSampleIntervalInductivo, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nudCTDserialSampleInterval, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudCTDserialOxUnits, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudCTDserialPresUnit, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.nudCTDserialTempUnit, System.ComponentModel.ISupportInitialize).EndInit()

@@ -69,7 +69,7 @@ Partial Public Class frmPrincipal
 
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents chkCTDserialOuputOx As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCTDserialOutputOx As System.Windows.Forms.CheckBox
     Friend WithEvents chkCTDserialTxSampleNum As System.Windows.Forms.CheckBox
     Friend WithEvents chkCTDserialOutputSV As System.Windows.Forms.CheckBox
     ''' <summary>

@@ -36,7 +36,7 @@ Public Class CtdSerialTests
 
     ''' <summary>Stores n samples, due from 15 Mar 2024 10:00:00 every 10 s, as sampling does.</summary>
     Private Shared Sub GuardarMuestras(f As frmPrincipal, n As Integer)
-        f.nudCTDserialSampleIntervalInductivo.Value = 10
+        f.nudCTDserialSampleInterval.Value = 10
         f.dtpCTDSerialSiguienteTomaDeMuestras.Value = New Date(2024, 3, 15, 10, 0, 0)
         For i As Integer = 1 To n
             Llamar(f, "CTDserial_Guardar_Muestra_enSD")
@@ -95,7 +95,7 @@ Public Class CtdSerialTests
 
             Assert.Equal("STARTLATER" & vbCrLf & "<!--start logging at = 15 Mar 2024 10:00:00, sample interval = 10 seconds-->" & vbCrLf & "<Executed/>" & vbCrLf,
                          par.Preguntar("STARTLATER", "<Executed/>" & vbCrLf))
-            Assert.True(f.chkCTDserialStarLater.Checked)
+            Assert.True(f.chkCTDserialStartLater.Checked)
             Assert.True(f.chkCTDSerialEncendido.Checked)
             Assert.Equal(New Date(2024, 3, 15, 10, 0, 0), f.mvarCTDSerialProxMuestra)
         End Using
@@ -113,8 +113,8 @@ Public Class CtdSerialTests
 
         Using f As frmPrincipal = NuevoFormulario()
             Llamar(f, "CTDserial_LeerConfiguracion")
-            Assert.Equal({30D, 1D, 1D, 2D, 1D, 1D}, {f.nudCTDserialSampleIntervalInductivo.Value, f.nudCTDserialOutputFormat.Value, f.nudCTDserialTempUnit.Value, f.nudCTDserialCondUnits.Value, f.nudCTDserialPresUnit.Value, f.nudCTDserialOxUnits.Value})
-            Assert.All({f.chkCTDserialPumpControl, f.chkCTDserialOutputTemp, f.chkCTDserialOutputCond, f.chkCTDserialOutputPres, f.chkCTDserialOuputOx, f.chkCTDserialOutputSal, f.chkCTDserialOutputSV, f.chkCTDserialTxSampleNum},
+            Assert.Equal({30D, 1D, 1D, 2D, 1D, 1D}, {f.nudCTDserialSampleInterval.Value, f.nudCTDserialOutputFormat.Value, f.nudCTDserialTempUnit.Value, f.nudCTDserialCondUnits.Value, f.nudCTDserialPresUnit.Value, f.nudCTDserialOxUnits.Value})
+            Assert.All({f.chkCTDserialPumpControl, f.chkCTDserialOutputTemp, f.chkCTDserialOutputCond, f.chkCTDserialOutputPres, f.chkCTDserialOutputOx, f.chkCTDserialOutputSal, f.chkCTDserialOutputSV, f.chkCTDserialTxSampleNum},
                        Sub(c) Assert.True(c.Checked, c.Name))
         End Using
     End Sub
@@ -124,7 +124,7 @@ Public Class CtdSerialTests
         Using par As New ParSerie(63), f As frmPrincipal = Arrancar(par)
             f.mvarCTDserialclock = New Date(2024, 3, 15, 10, 15, 0)
             f.nudCTDserialSampleNumber.Value = 7
-            f.nudCTDserialSampleIntervalInductivo.Value = 30
+            f.nudCTDserialSampleInterval.Value = 30
             f.nudCTDserialOutputFormat.Value = 1
             f.nudCTDserialTempUnit.Value = 1
             f.nudCTDserialCondUnits.Value = 1
@@ -147,7 +147,7 @@ Public Class CtdSerialTests
 
             Assert.Equal("STOP" & vbCrLf & "<!--logging stopped-->" & vbCrLf & "<Executed/>" & vbCrLf, par.Preguntar("STOP", "<Executed/>" & vbCrLf))
             Assert.False(f.chkCTDSerialEncendido.Checked)
-            Assert.False(f.chkCTDserialStarLater.Checked)
+            Assert.False(f.chkCTDserialStartLater.Checked)
             Assert.Equal(1999, f.mvarCTDSerialProxMuestra.Year)
             Assert.Contains("not logging, stop command" & vbCrLf, par.Preguntar("DS", "<Executed/>" & vbCrLf))
 
@@ -232,12 +232,12 @@ Public Class CtdSerialTests
     Public Sub La_configuracion_guardada_vuelve_entera_y_sin_fichero_nada_cambia()
         Using f As frmPrincipal = NuevoFormulario()
             f.chkCTDserialPumpControl.Checked = True
-            f.nudCTDserialSampleIntervalInductivo.Value = 45
+            f.nudCTDserialSampleInterval.Value = 45
             f.nudCTDserialOutputFormat.Value = 2
             f.chkCTDserialOutputCond.Checked = True
             f.nudCTDserialCondUnits.Value = 1
             f.nudCTDserialPresUnit.Value = 1
-            f.chkCTDserialOuputOx.Checked = True
+            f.chkCTDserialOutputOx.Checked = True
             f.chkCTDserialOutputSV.Checked = True
             f.nudCTDserialSampleNumber.Value = 42
             Llamar(f, "CTDserial_Actualizar_Configuracion_CTD_Actual")
@@ -247,9 +247,9 @@ Public Class CtdSerialTests
         Using f As frmPrincipal = NuevoFormulario()
             Llamar(f, "CTDserial_LeerConfiguracion")
             Assert.Equal("True#45#2#False#0#True#1#False#1#True#0#False#True#False#42",
-                         String.Join("#", f.chkCTDserialPumpControl.Checked, f.nudCTDserialSampleIntervalInductivo.Value, f.nudCTDserialOutputFormat.Value, f.chkCTDserialOutputTemp.Checked,
+                         String.Join("#", f.chkCTDserialPumpControl.Checked, f.nudCTDserialSampleInterval.Value, f.nudCTDserialOutputFormat.Value, f.chkCTDserialOutputTemp.Checked,
                                      f.nudCTDserialTempUnit.Value, f.chkCTDserialOutputCond.Checked, f.nudCTDserialCondUnits.Value, f.chkCTDserialOutputPres.Checked, f.nudCTDserialPresUnit.Value,
-                                     f.chkCTDserialOuputOx.Checked, f.nudCTDserialOxUnits.Value, f.chkCTDserialOutputSal.Checked, f.chkCTDserialOutputSV.Checked, f.chkCTDserialTxSampleNum.Checked,
+                                     f.chkCTDserialOutputOx.Checked, f.nudCTDserialOxUnits.Value, f.chkCTDserialOutputSal.Checked, f.chkCTDserialOutputSV.Checked, f.chkCTDserialTxSampleNum.Checked,
                                      f.nudCTDserialSampleNumber.Value))
             Assert.Contains("-- Configuración recuperada correctamente desde fichero.", f.rtbxCTDSerialLog.Text)
         End Using

@@ -108,7 +108,7 @@ Public Class CtdTests
             f.nudCTDCondUnits.Value = 2
             f.chkCTDOutputPres.Checked = True
             f.nudCTDPresUnit.Value = 1
-            f.chkCTDOuputOx.Checked = True
+            f.chkCTDOutputOx.Checked = True
             f.nudCTDOxUnits.Value = 1
             f.chkCTDOutputSal.Checked = True
             f.chkCTDOutputSV.Checked = True
@@ -125,7 +125,7 @@ Public Class CtdTests
             Assert.Equal(7D, g.nudCTDidActual.Value)
             Assert.Equal({True, True, True, True, True, True, True, True},
                          {g.chkCTDpumpControl.Checked, g.chkCTDOutputTemp.Checked, g.chkCTDOutputCond.Checked, g.chkCTDOutputPres.Checked,
-                          g.chkCTDOuputOx.Checked, g.chkCTDOutputSal.Checked, g.chkCTDOutputSV.Checked, g.chkCTDTxSampleNum.Checked})
+                          g.chkCTDOutputOx.Checked, g.chkCTDOutputSal.Checked, g.chkCTDOutputSV.Checked, g.chkCTDTxSampleNum.Checked})
             Assert.Equal({45D, 1D, 1D, 2D, 1D, 1D, 12D},
                          {g.nudCTDSampleIntervalInductivo.Value, g.nudCTDOutputFormat.Value, g.nudCTDTempUnit.Value, g.nudCTDCondUnits.Value,
                           g.nudCTDPresUnit.Value, g.nudCTDOxUnits.Value, g.nudCTDsampleNumber.Value})
